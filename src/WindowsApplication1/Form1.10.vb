@@ -7,7 +7,6 @@ Partial Public Class Form1
     ''' <summary>
     ''' Used as the caption of the mode-error message box.
     ''' </summary>
-    Private Const AppTitle = "Radio Frequency  x86 v. 1.6.2  (fw 3.5) - Copyright by Jane Doe, Sampletown"
 
 #Region "variables"
 

@@ -10,7 +10,6 @@ Namespace WindowsApplication1
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Const AppTitle As String = "Radio Frequency  x86 v. 1.6.2  (fw 3.5) - Copyright by John Doe, Anytown"
 
 
     Friend WithEvents Button37 As System.Windows.Forms.Button
@@ -391,7 +390,7 @@ Partial Public Class Form1
                     i = Val(temp) / 100
                     TextBox51.Text = i.ToString("N2")
 
-                    temp = Trim(temp) + "0"
+                    temp = Strings.Trim(temp) + "0"
                     txtSend.Text = CStr(i * 1000.ToString)
 
                     'Read MODE when Frequency is read.

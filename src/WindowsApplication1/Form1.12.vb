@@ -11,7 +11,6 @@ Namespace WindowsApplication1
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Const AppTitle As String = "Radio Frequency  x86 v. 1.6.2  (fw 3.5) - Copyright by Jane Sample, Sampletown"
 
 #Region "Designer-Editor and Methods:"
 

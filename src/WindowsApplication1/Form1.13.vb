@@ -8,7 +8,6 @@ Namespace WindowsApplication1
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Const AppTitle As String = "Radio Frequency  x86 v. 1.6.2  (fw 3.5) - Copyright by John Sample, Sampleville"
 
     Friend WithEvents datapanel As System.Windows.Forms.Panel
     Friend WithEvents ComboBox5 As System.Windows.Forms.ComboBox
@@ -597,6 +596,40 @@ Partial Public Class Form1
         ' Returns "" when the dialog is cancelled.
         Return fn
     End Function
+    Public Function OpendBFile(ByVal currpath As Object) As String
+        Dim fn As String = ""
+        Dim openDlg As OpenFileDialog = New OpenFileDialog()
+        openDlg.Filter = "Text Files (*.txt)|*.txt|CSV Files (*.csv)|*.csv|All Files(*.*)|*.*"
+        openDlg.FilterIndex = 1
+        openDlg.InitialDirectory = currpath
+
+        If openDlg.ShowDialog() = DialogResult.OK Then
+            fn = openDlg.FileName
+        End If
+        Return fn
+    End Function
+    Public Function LoadSessionFile(ByVal currpath As Object) As String
+        Dim fn As String = ""
+        Dim openDlg As OpenFileDialog = New OpenFileDialog()
+        openDlg.Filter = "Session Files (*.cfg)|*.cfg|All Files(*.*)|*.*"
+        openDlg.FilterIndex = 1
+        openDlg.InitialDirectory = currpath
+
+        If openDlg.ShowDialog() = DialogResult.OK Then
+            fn = openDlg.FileName
+        End If
+        Return fn
+    End Function
+    ''' <summary>
+    ''' Brings the window of the instance already running to the front and ends this one.
+    ''' </summary>
+    Public Sub ActivatePrevInstance(ByVal title As String)
+        Try
+            AppActivate(title)
+        Catch ex As Exception
+        End Try
+        End
+    End Sub
     ''' <summary>
     ''' Left click starts execute1 if the file exists and silently ignores start failures. Right
     ''' click picks a program, stores it only if the file exists, and starts it at once. On cancel,

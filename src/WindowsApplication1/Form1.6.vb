@@ -6,7 +6,6 @@ Namespace WindowsApplication1
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Const AppTitle As String = "Radio Frequency  x86 v. 1.6.2  (fw 3.5) - Copyright by Jon Sample, Sampleton"
 
     Friend WithEvents TextBox13 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox2 As System.Windows.Forms.TextBox

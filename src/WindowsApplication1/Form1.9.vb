@@ -10,7 +10,6 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
 
-    Const AppTitle As String = "Radio Frequency  x86 v. 1.6.2  (fw 3.5) - Copyright by Pelmelia Prirovel, Padova/Italy"
 
 
     ' ------------------------------------- form end -----------------------------------

@@ -1,0 +1,6 @@
+Namespace WindowsApplication1
+Partial Class Form1
+    Private Sub InitializeComponentPart2()
+    End Sub
+End Class
+End Namespace
