@@ -214,6 +214,7 @@ Partial Public Class Form1
         form1sizexy.X = "1565"
         form1sizexy.Y = "767"
         Me.Size = form1sizexy
+        form1lastxy = Me.Size
 
         ' Timer4 runs once per second from load on. ClosePort does not stop it.
         Timer4.Interval = 1000
@@ -231,6 +232,14 @@ Partial Public Class Form1
 
     End Sub
 
+
+    ''' <summary>
+    ''' A size the user gives the window with no view open is the one it returns to when a view
+    ''' closes.
+    ''' </summary>
+    Private Sub Form1_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
+        If Not Panel2.Visible And Not Panel11.Visible And Not Panel9.Visible And Not Panel10.Visible And Button7.Tag = 0 Then form1lastxy = Me.Size
+    End Sub
 
     Private Sub cboPort_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPort.SelectedIndexChanged
         ' portcom follows only selections from the list, not typed text.

@@ -1,0 +1,66 @@
+Imports System.Reflection
+Imports WindowsApplication1
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program as My.Application does and answers the message boxes a step shows.
+''' </summary>
+Public Module TestSupport
+
+    ''' <summary>The texts of the message boxes answered during the last Answer call.</summary>
+    Public Shown As New List(Of String)
+
+    ''' <summary>
+    ''' Makes the main form through the program's own start (My.MyApplication.OnCreateMainForm)
+    ''' and shows it; Form1_Load's message is answered.
+    ''' </summary>
+    Public Function StartProgram() As Form1
+        Dim app As New My.MyApplication()
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        GetType(My.MyApplication).GetMethod("OnCreateMainForm", flags).Invoke(app, Nothing)
+        Dim main As Form1 = CType(GetType(My.MyApplication).GetProperty("MainForm", flags).GetValue(app), Form1)
+        Answer(Sub() main.Show())
+        Return main
+    End Function
+
+    ''' <summary>
+    ''' Runs the step and answers each message box it shows with the next of the answers (OK once
+    ''' they run out). Their texts land in Shown.
+    ''' </summary>
+    Public Sub Answer(ByVal stepToRun As Action, ByVal ParamArray answers() As DialogResult)
+        Dim queue As New Queue(Of DialogResult)(answers)
+        Shown.Clear()
+        Dim timer As New Timer With {.Interval = 30}
+        AddHandler timer.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If box.Visible AndAlso box.GetType().FullName.Contains("MessageBox") Then
+                        Shown.Add(MessageText(box))
+                        box.DialogResult = If(queue.Count > 0, queue.Dequeue(), DialogResult.OK)
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        Try
+            stepToRun()
+            Application.DoEvents()
+        Finally
+            timer.Stop()
+            timer.Dispose()
+        End Try
+    End Sub
+
+    Private Function MessageText(ByVal box As Form) As String
+        For Each field As FieldInfo In box.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance)
+            If field.FieldType Is GetType(String) AndAlso field.Name.Contains("text") Then Return CStr(field.GetValue(box))
+        Next
+        Return box.Text
+    End Function
+
+    ''' <summary>Calls one of the form's own handlers by name.</summary>
+    Public Sub Handle(ByVal target As Object, ByVal handler As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, New Object() {target, e})
+    End Sub
+
+End Module
