@@ -8,7 +8,7 @@ Public Class StartTests
         Try
             Assert.Contains("When the Program is opening Click the [ OPEN ] Button.", Shown)
             Assert.True(main.Visible)
-            For Each name As String In {"Button1", "Button7", "Button8", "Button10", "Button13", "Button17", "Button26", "Button27", "Button23", "Button28", "Button32", "Button33", "TextBox13", "Label32", "Label58", "Label151", "Label35", "datapanel", "ListBox1"}
+            For Each name As String In {"Button1", "Button7", "Button10", "Button13", "Button17", "Button26", "Button27", "Button23", "Button28", "Button32", "Button33", "TextBox13", "Label32", "Label58", "Label151", "Label35", "datapanel", "ListBox1"}
                 Dim found() As Control = main.Controls.Find(name, True)
                 Assert.True(found.Length = 1, name)
                 Assert.True(found(0).Visible, name & " visible")

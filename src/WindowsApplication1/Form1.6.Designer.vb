@@ -785,6 +785,7 @@ Partial Class Form1
         Me.Label209.TabIndex = 47
         Me.Label209.Text = "0"
         Me.Label209.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label209.Visible = False
         '
         'Button43
         '
@@ -798,6 +799,7 @@ Partial Class Form1
         Me.Button43.Text = "Save Freq"
         Me.lbls9ToolTip.SetToolTip(Me.Button43, "Copy the current frequency + mode into [ Saved Radio Stations ] <List 3>.")
         Me.Button43.UseVisualStyleBackColor = False
+        Me.Button43.Visible = False
         '
         'Label32
         '
