@@ -14,7 +14,7 @@ Public Class StartTests
                 Assert.True(found(0).Visible, name & " visible")
             Next
         Finally
-            main.Close()
+            CloseProgram(main)
         End Try
     End Sub
 

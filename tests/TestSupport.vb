@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Reflection
 Imports WindowsApplication1
 
@@ -13,9 +14,23 @@ Public Module TestSupport
 
     ''' <summary>
     ''' Makes the main form through the program's own start (My.MyApplication.OnCreateMainForm)
-    ''' and shows it; Form1_Load's message is answered.
+    ''' and shows it; Form1_Load's message is answered. Each start runs with Module1's state as at
+    ''' a new start, in a new current folder that holds copies of the data files shipped beside
+    ''' the exe (*.txt and the Work Folder), as a user starts it from there.
     ''' </summary>
     Public Function StartProgram() As Form1
+        Dim shipped As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "app-test-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        For Each file As String In Directory.GetFiles(shipped, "*.txt")
+            IO.File.Copy(file, Path.Combine(folder, Path.GetFileName(file)))
+        Next
+        If Directory.Exists(Path.Combine(shipped, "Work Folder")) Then
+            FileIO.FileSystem.CopyDirectory(Path.Combine(shipped, "Work Folder"), Path.Combine(folder, "Work Folder"))
+        End If
+        Directory.SetCurrentDirectory(folder)
+        GetType(Module1).TypeInitializer.Invoke(Nothing, Nothing)
+
         Dim app As New My.MyApplication()
         Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
         GetType(My.MyApplication).GetMethod("OnCreateMainForm", flags).Invoke(app, Nothing)
@@ -23,6 +38,11 @@ Public Module TestSupport
         Answer(Sub() main.Show())
         Return main
     End Function
+
+    ''' <summary>Closes the program as the user does; its closing questions get the answers.</summary>
+    Public Sub CloseProgram(ByVal main As Form1, ByVal ParamArray answers() As DialogResult)
+        Answer(Sub() main.Close(), answers)
+    End Sub
 
     ''' <summary>
     ''' Runs the step and answers each message box it shows with the next of the answers (OK once
