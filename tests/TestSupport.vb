@@ -19,7 +19,7 @@ Public Module TestSupport
     ''' the exe (*.txt and the Work Folder), as a user starts it from there.
     ''' </summary>
     Public Function StartProgram() As Form1
-        Dim shipped As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim shipped As String = Path.GetDirectoryName(GetType(TestSupport).Assembly.Location)
         Dim folder As String = Path.Combine(Path.GetTempPath(), "app-test-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         For Each file As String In Directory.GetFiles(shipped, "*.txt")
