@@ -42,10 +42,11 @@ Partial Public Class Form1
         If result = Windows.Forms.DialogResult.Yes Then
             Try
                 If Len(Trim(Frequency)) > 0 Then
-                    ' Dots are taken as thousands separators and the comma as the decimal mark, so
-                    ' "14.074.000,00" becomes "14074000.00".
-                    Frequency = Replace(Frequency, ".", "")
-                    Frequency = Replace(Frequency, ",", ".")
+                    ' TextBox51 holds the N2 text of the current culture: its group separators are
+                    ' dropped and its decimal mark becomes a dot, so "14,074,000.00" (or
+                    ' "14.074.000,00") becomes "14074000.00".
+                    Frequency = Replace(Frequency, Globalization.NumberFormatInfo.CurrentInfo.NumberGroupSeparator, "")
+                    Frequency = Replace(Frequency, Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator, ".")
                     p = InStr(Frequency, ".", CompareMethod.Text)
                     If p > 0 Then
                         ' InStr is 1-based and Substring is 0-based, so starting at p skips the
@@ -192,8 +193,8 @@ Partial Public Class Form1
         If result = Windows.Forms.DialogResult.Yes Then
             Try
                 If Len(Trim(Frequency)) > 0 Then
-                    Frequency = Replace(Frequency, ".", "")
-                    Frequency = Replace(Frequency, ",", ".")
+                    Frequency = Replace(Frequency, Globalization.NumberFormatInfo.CurrentInfo.NumberGroupSeparator, "")
+                    Frequency = Replace(Frequency, Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator, ".")
                     p = InStr(Frequency, ".", CompareMethod.Text)
                     If p > 0 Then
                         textdot = Frequency.Substring(p, Len(Frequency) - p)

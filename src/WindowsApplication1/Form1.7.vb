@@ -593,6 +593,17 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
     End Sub
 
     ''' <summary>
+    ''' Deletes the selected station of List 1 and marks the list, so closing offers to rewrite
+    ''' Frequency.txt.
+    ''' </summary>
+    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
+        If ListBox1.SelectedIndex >= 0 Then
+            ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
+            savefrequencyfile = True
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Wraps the picked mode in angle brackets, the form the list handlers parse. An empty
     ''' TextBox11 with USB picked becomes "&lt;USB&gt;,". Later picks are appended after a comma.
     ''' </summary>

@@ -105,13 +105,13 @@ Partial Public Class Form1
                 Next
             Next
 
-            ' The current frequency is copied in. Dots are dropped first and then commas turn into
-            ' dots, so "14.070,50" becomes "14070.50". Reversing the two steps would delete the
-            ' decimal point.
+            ' The current frequency is copied in. TextBox51 holds the N2 text of the current
+            ' culture: its group separators are dropped first and then its decimal mark turns into
+            ' a dot, so "14,070.50" (or "14.070,50") becomes "14070.50".
             TextBox5.Text = TextBox51.Text '' FREQUENCY
 
-            TextBox5.Text = Replace(TextBox5.Text, ".", "")  ' first remove all .  '' FREQUENCY
-            TextBox5.Text = Replace(TextBox5.Text, ",", ".") ' then change back the , with .     FOR ALL Frequency
+            TextBox5.Text = Replace(TextBox5.Text, Globalization.NumberFormatInfo.CurrentInfo.NumberGroupSeparator, "")  ' first remove all group separators  '' FREQUENCY
+            TextBox5.Text = Replace(TextBox5.Text, Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator, ".") ' then change back the decimal mark with .     FOR ALL Frequency
 
             ' For EDIT : remove radio button - add list of second lists
             Label13.Visible() = True : Label50.Visible() = True : ComboBox3.Visible() = True
@@ -229,7 +229,7 @@ Partial Public Class Form1
             FileOpen(1, filename, OpenMode.Output, OpenAccess.Default, OpenShare.Default, -1)
 
             ' Header lines start with ";".
-            PrintLine(1, ";" & "Copyright by Jane Sample, Sampleville - http://www.sample-radio.example")
+            PrintLine(1, ";" & "Copyright by Sample Author, Sampletown - http://www.stationlist.example")
             PrintLine(1, ";")
             PrintLine(1, ";" & "You should not change any data in this datafile. In any case you must follow the 'column-structure'.")
 
