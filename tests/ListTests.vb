@@ -18,9 +18,6 @@ Public Class ListTests
     ''' </summary>
     Friend Shared Function StartAndOpen(ByVal ParamArray savedRec() As String) As Form1
         Dim main As Form1 = StartProgram()
-        For Each shipped As String In Directory.GetFiles(Path.GetDirectoryName(GetType(ListTests).Assembly.Location), "*.txt")
-            If Not File.Exists(Path.GetFileName(shipped)) Then File.Copy(shipped, Path.GetFileName(shipped))
-        Next
         If savedRec.Length > 0 Then File.WriteAllLines("SavedRec.txt", savedRec)
         Answer(Sub() main.Button1.PerformClick())
         Return main
