@@ -155,7 +155,7 @@ Partial Public Class Form1
                 ' In interrupt mode each step waits on a modal box until the user continues.
                 ' Otherwise the step waits delaytime milliseconds.
                 If equwer = True Then
-                    MsgBox(newfrequency.ToString("f2"))
+                    MsgBox((newfrequency - incfreq).ToString("f2"))
                 Else
                     System.Threading.Thread.Sleep(delaytime)
                 End If
@@ -446,6 +446,7 @@ Partial Public Class Form1
             RepeatError = False
             Button12.Tag = 0
             Button12.BackColor = Color.Brown
+            repeatscan = False
             Button9.Text = "Stop"
             cbxscanelad.Checked = False
         Else
