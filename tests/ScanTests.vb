@@ -17,7 +17,7 @@ Public Class ScanTests
         End If
         Answer(Sub() main.Button1.PerformClick())
         Answer(Sub() main.Button13.PerformClick())
-        Answer(Sub() Handle(main, "Button32_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)), DialogResult.Yes)
+        Answer(Sub() MouseUp(main.Button32, MouseButtons.Left), DialogResult.Yes)
         Assert.True(omnirigstatusOK)
         main.cbodelay.SelectedItem = "100"
         main.cbostep.SelectedItem = "Step 1 KHz"
@@ -108,7 +108,7 @@ Public Class ScanTests
     Public Sub ScanTheListTunesTheListTheListBoxNames()
         Dim main As Form1 = StartWithOmniRig("   7100.00 Saved One  <AM>", "   7100.00 Saved Twin", "  15400.00 Saved Two  <USB>")
         Try
-            Handle(main, "Button5_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+            MouseUp(main.Button5, MouseButtons.Left)
             Assert.Equal("3", main.TextBox13.Text)
             main.cbxscandb.Checked = True
             Assert.Equal(Shows(7100, 15400), Scan(main, "", ""))
