@@ -76,15 +76,18 @@ Public Class ScanTests
 
     <Fact>
     Public Sub RepeatRunsThatManyPassesThenIsOff()
-        Dim main As Form1 = StartWithOmniRig()
+        Dim main As Form1 = StartWithOmniRig("   7100.00 Saved One", "  15400.00 Saved Two")
         Try
+            MouseUp(main.Button5, MouseButtons.Left)
             main.Button12.PerformClick()
             main.TextBox15.Text = "3"
-            Dim pass() As String = Shows(7000, 7001, 7002)
-            Assert.Equal(pass.Concat(pass).Concat(pass), Scan(main, "7000", "7001"))
+            main.cbxscandb.Checked = True
+            Dim pass() As String = Shows(7100, 15400)
+            Assert.Equal(pass.Concat(pass).Concat(pass), Scan(main, "", ""))
+            Assert.Empty(Shown)
             Assert.Equal(Drawing.Color.Brown, main.Button12.BackColor)
             ' Repeat is off again, as the button shows: the next start runs one pass.
-            Assert.Equal(pass, Scan(main, "7000", "7001"))
+            Assert.Equal(Shows(7000, 7001, 7002), Scan(main, "7000", "7001"))
         Finally
             CloseProgram(main)
         End Try

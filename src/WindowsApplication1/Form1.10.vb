@@ -434,12 +434,15 @@ Partial Public Class Form1
             Timer3.Enabled = False
             Timer5.Enabled = False
             Timer6.Enabled = False
+            Dim scandb As Boolean = cbxscandb.Checked, equwer As Boolean = cbxinterruptscan.Checked
             For n As Integer = 0 To repeats - 1
                 ' Shows the passes left: for 3 repeats it shows "Stop 3", "Stop 2", "Stop 1".
                 Button9.Text = "Stop " & (repeats - n.ToString)
                 ' Checked before each pass. It is set by the Stop button or by the limit error in
                 ' startscanning.
                 If RepeatError = True Then Exit For
+                ' Each pass clears both options at its end: every pass scans as selected at Start.
+                cbxscandb.Checked = scandb : cbxinterruptscan.Checked = equwer
                 startscanning() 'start the scan..
             Next
             ' Cleared so the next Start is not stopped at once.
