@@ -155,7 +155,7 @@ Partial Public Class Form1
                 ' In interrupt mode each step waits on a modal box until the user continues.
                 ' Otherwise the step waits delaytime milliseconds.
                 If equwer = True Then
-                    MsgBox(newfrequency.ToString("f2"))
+                    MsgBox((newfrequency - incfreq).ToString("f2"))
                 Else
                     System.Threading.Thread.Sleep(delaytime)
                 End If
@@ -434,18 +434,22 @@ Partial Public Class Form1
             Timer3.Enabled = False
             Timer5.Enabled = False
             Timer6.Enabled = False
+            Dim scandb As Boolean = cbxscandb.Checked, equwer As Boolean = cbxinterruptscan.Checked
             For n As Integer = 0 To repeats - 1
                 ' Shows the passes left: for 3 repeats it shows "Stop 3", "Stop 2", "Stop 1".
                 Button9.Text = "Stop " & (repeats - n.ToString)
                 ' Checked before each pass. It is set by the Stop button or by the limit error in
                 ' startscanning.
                 If RepeatError = True Then Exit For
+                ' Each pass clears both options at its end: every pass scans as selected at Start.
+                cbxscandb.Checked = scandb : cbxinterruptscan.Checked = equwer
                 startscanning() 'start the scan..
             Next
             ' Cleared so the next Start is not stopped at once.
             RepeatError = False
             Button12.Tag = 0
             Button12.BackColor = Color.Brown
+            repeatscan = False
             Button9.Text = "Stop"
             cbxscanelad.Checked = False
         Else
