@@ -133,6 +133,7 @@ Public Class ScanTests
             Assert.Equal({"Check Frequency limits from > to." & vbCrLf & vbCrLf & "Check the ""[ ] Scan the List"" Option."}, Shown)
             Assert.False(repeatscan)
             main.cbxscandb.Checked = True
+            main.ListBox1.Items.Clear()
             Assert.Empty(Scan(main, "", ""))
             Assert.Equal({"Select the [Open] Button and load the dBase."}, Shown)
         Finally

@@ -74,6 +74,7 @@ Public Class ServiceTests
     Public Sub DbAndHelpFilesOpenInNotepad()
         Dim main As Form1 = StartProgram()
         Try
+            File.Delete("FieldDescription.txt")
             Answer(Sub() Raise(main.Label58, "OnClick", EventArgs.Empty))
             Assert.Equal({"The dB description file ""FieldDescription.txt"" is missing."}, Shown)
             For Each help As KeyValuePair(Of Label, String) In {New KeyValuePair(Of Label, String)(main.Label58, "FieldDescription.txt"),
