@@ -163,6 +163,69 @@ Partial Public Class Form1
 
     End Sub
 
+    Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
+        Dim sessionfile As String
+        Dim n As Integer
+
+        If Not StartLoad Then
+            MsgBox("Translation Error. Did you Click the [ OPEN ] Button ?")
+            Exit Sub
+        End If
+        ' Input only the Filename: the session is stored as <FileName>.cfg in the Work Folder.
+        If Trim(txtsavesession.Text) = "" Then
+            MsgBox(" Input a [ FileName ]")
+            Exit Sub
+        End If
+        sessionfile = CurDir() & "\Work Folder\" & Trim(txtsavesession.Text) & ".cfg"
+
+        Try
+            ' The sections in the order Button19_Click reads them back.
+            FileOpen(1, sessionfile, OpenMode.Output)
+            PrintLine(1, "[FieldDivisor]")
+            PrintLine(1, TextBox16.Text)
+            PrintLine(1, "[byDivisor]")
+            PrintLine(1, RadioButton1.Checked.ToString)
+            PrintLine(1, "[byPosition]")
+            PrintLine(1, RadioButton2.Checked.ToString)
+            PrintLine(1, "[PositionFields]")
+            For n = 1 To 8
+                PrintLine(1, byposfields(n).Text)
+            Next n
+            PrintLine(1, "[DelimiterFields]")
+            For n = 1 To 8
+                PrintLine(1, byDelimiter(n).Text)
+            Next n
+            PrintLine(1, "[YourRecFields]")
+            For n = 1 To 8
+                PrintLine(1, yourrecfields(n).Text)
+            Next n
+            PrintLine(1, "[LocalFields]")
+            For n = 1 To 8
+                PrintLine(1, localrecfields(n).Text)
+            Next n
+            PrintLine(1, "[TestField]")
+            PrintLine(1, dbrecord.Text)
+            PrintLine(1, "[YourdB]")
+            PrintLine(1, yourdbfilepath)
+            FileClose(1)
+        Catch ex As Exception
+            FileClose(1)
+            MessageBox.Show("File: " & sessionfile & "   not found/no access!", "File not Found", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End Try
+        FlexibleMessageBox.Show("Data saved in File:" & vbCrLf & sessionfile, AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton1.CheckedChanged, RadioButton2.CheckedChanged
+        ' The read mode shows its own input fields: By Positions the From,To fields TextBox17 to
+        ' TextBox24 with the help of field 8, By Delimiter the field numbers TextBox25 to TextBox32.
+        For n As Integer = 17 To 32
+            GroupBox3.Controls("TextBox" & n.ToString).Visible = If(n < 25, RadioButton2.Checked, RadioButton1.Checked)
+        Next
+        Label119.Visible = RadioButton2.Checked
+        Label64.Visible = RadioButton1.Checked
+    End Sub
+
 #Region "CLEAR:"
 
     Private Sub Label101_Click(sender As Object, e As EventArgs) Handles Label101.Click

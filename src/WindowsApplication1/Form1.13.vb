@@ -417,6 +417,13 @@ Partial Public Class Form1
     Private Sub dbrecord_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dbrecord.TextChanged
         Label116.Text = dbrecord.Text.Length
     End Sub
+    ''' <summary>
+    ''' FieldPos (Label66): the position of the character after the cursor, counted from 1 as
+    ''' Translatebypos counts.
+    ''' </summary>
+    Private Sub dbrecord_MouseUp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dbrecord.MouseUp, dbrecord.KeyUp
+        Label66.Text = dbrecord.SelectionStart + 1
+    End Sub
 
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         Dim result As DialogResult = MessageBox.Show("Proceed ?", "Exit the Import procedure.", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
@@ -437,6 +444,26 @@ Partial Public Class Form1
             form1sizexy.Y = "767"
             MyBase.Size = form1sizexy
         End If
+    End Sub
+
+    Private Sub Label35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label35.Click
+        ' [ Import dBase ]: the reverse of [ EXIT ] (Button16). A click while the view shows puts it
+        ' aside so List 1 can be checked; inputviewopen stays True until [ EXIT ].
+        If Panel3.Visible Then
+            Panel3.Visible = False
+            datapanel.Visible = True
+            Exit Sub
+        End If
+        form1sizexy = MyBase.Size
+        form1sizexy.X = "1565"
+        form1sizexy.Y = "767"
+        MyBase.Size = form1sizexy
+        datapanel.Visible = False
+        Panel3.Visible = True
+        Panel3.BringToFront()
+        Panel4.Visible = True
+        Panel4.BringToFront()
+        inputviewopen = True
     End Sub
     Private Sub Label109_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label109.Click
         FlexibleMessageBox.Show("The Last Field No 8 is editable x 1 Record only." & vbCrLf & vbCrLf & _
