@@ -624,28 +624,20 @@ Partial Public Class Form1
         Return fn
     End Function
     Public Function OpendBFile(ByVal currpath As Object) As String
-        Dim fn As String = ""
-        Dim openDlg As OpenFileDialog = New OpenFileDialog()
-        openDlg.Filter = "Text Files (*.txt)|*.txt|CSV Files (*.csv)|*.csv|All Files(*.*)|*.*"
-        openDlg.FilterIndex = 1
-        openDlg.InitialDirectory = currpath
-
-        If openDlg.ShowDialog() = DialogResult.OK Then
-            fn = openDlg.FileName
-        End If
-        Return fn
+        Return OpenFileIn(currpath, "Text Files (*.txt)|*.txt|CSV Files (*.csv)|*.csv|All Files(*.*)|*.*")
     End Function
     Public Function LoadSessionFile(ByVal currpath As Object) As String
-        Dim fn As String = ""
+        Return OpenFileIn(currpath, "Session Files (*.cfg)|*.cfg|All Files(*.*)|*.*")
+    End Function
+    ''' <summary>
+    ''' The file picked in the folder, or "" when the dialog is cancelled.
+    ''' </summary>
+    Private Function OpenFileIn(ByVal currpath As Object, ByVal filter As String) As String
         Dim openDlg As OpenFileDialog = New OpenFileDialog()
-        openDlg.Filter = "Session Files (*.cfg)|*.cfg|All Files(*.*)|*.*"
-        openDlg.FilterIndex = 1
+        openDlg.Filter = filter
         openDlg.InitialDirectory = currpath
-
-        If openDlg.ShowDialog() = DialogResult.OK Then
-            fn = openDlg.FileName
-        End If
-        Return fn
+        If openDlg.ShowDialog() = DialogResult.OK Then Return openDlg.FileName
+        Return ""
     End Function
     ''' <summary>
     ''' Brings the window of the instance already running to the front and ends this one.
