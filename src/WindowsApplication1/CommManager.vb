@@ -1,5 +1,6 @@
 Imports System.IO.Ports
 Imports System.Text
+Imports System.Threading
 
 Namespace WindowsApplication1
 ''' <summary>
@@ -22,6 +23,7 @@ Public Class CommManager
     End Enum
 
     Public WithEvents comPort As New SerialPort()
+    Private reader As Thread
 
     Public Property BaudRate As String = ""
     Public Property Parity As String = ""
@@ -39,12 +41,16 @@ Public Class CommManager
     Public Sub OpenPort()
         Try
             If comPort.IsOpen Then comPort.Close()
+            If reader IsNot Nothing Then reader.Join()
             comPort.PortName = portcom
             comPort.BaudRate = Integer.Parse(BaudRate)
             comPort.Parity = CType([Enum].Parse(GetType(Parity), Parity), Parity)
             comPort.StopBits = CType([Enum].Parse(GetType(StopBits), StopBits), StopBits)
             comPort.DataBits = Integer.Parse(DataBits)
+            comPort.ReadTimeout = 200
             comPort.Open()
+            reader = New Thread(AddressOf ReadPort) With {.IsBackground = True}
+            reader.Start()
         Catch ex As Exception
             DisplayData(ex.Message)
         End Try
@@ -76,15 +82,25 @@ Public Class CommManager
         Return bytes
     End Function
 
-    Private Sub comPort_DataReceived(ByVal sender As Object, ByVal e As SerialDataReceivedEventArgs) Handles comPort.DataReceived
-        Dim count As Integer = comPort.BytesToRead
-        Dim bytes(count - 1) As Byte
-        comPort.Read(bytes, 0, count)
-        Dim hexText As New StringBuilder()
-        For Each b As Byte In bytes
-            hexText.Append(b.ToString("X2")).Append(" ")
-        Next
-        DisplayData(hexText.ToString())
+    ''' <summary>
+    ''' Reads while the port is open and shows each chunk that comes in. A thread of its own, since
+    ''' Mono's SerialPort raises no DataReceived event.
+    ''' </summary>
+    Private Sub ReadPort()
+        Dim bytes(255) As Byte
+        Do While comPort.IsOpen
+            Try
+                Dim count As Integer = comPort.Read(bytes, 0, bytes.Length)
+                Dim hexText As New StringBuilder()
+                For i As Integer = 0 To count - 1
+                    hexText.Append(bytes(i).ToString("X2")).Append(" ")
+                Next
+                DisplayData(hexText.ToString())
+            Catch ex As TimeoutException
+            Catch ex As Exception
+                Exit Do
+            End Try
+        Loop
     End Sub
 
     ''' <summary>

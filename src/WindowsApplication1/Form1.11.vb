@@ -353,6 +353,11 @@ Partial Public Class Form1
         End If
     End Sub
 
+    Private Sub SMeter_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles SMeter.Paint
+        ' smetervalue runs from 0 to 255 (the S-meter byte times 17) over the panel's width.
+        e.Graphics.FillRectangle(Brushes.Yellow, 0, 0, smetervalue * SMeter.ClientSize.Width \ 255, SMeter.ClientSize.Height)
+    End Sub
+
 
     Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
         'Timed Event Occurs this position
@@ -377,7 +382,7 @@ Partial Public Class Form1
             comm.WriteData(CStr(strtasto1)) ' + 00 
             System.Threading.Thread.Sleep(10)   'wait...
             inputstrstart = InStr(rtbDisplay.Text, strtasto2, vbTextCompare)
-            If inputstrstart = 17 Then
+            If inputstrstart = 16 Then
                 freqstr = Mid(rtbDisplay.Text, 1, 11)
                 modestr = Mid(rtbDisplay.Text, 13, 2)
             End If
