@@ -24,6 +24,7 @@ Public Class CommManager
 
     Public WithEvents comPort As New SerialPort()
     Private reader As Thread
+    Private reading As Boolean
 
     Public Property BaudRate As String = ""
     Public Property Parity As String = ""
@@ -40,8 +41,7 @@ Public Class CommManager
     ''' </summary>
     Public Sub OpenPort()
         Try
-            If comPort.IsOpen Then comPort.Close()
-            If reader IsNot Nothing Then reader.Join()
+            ClosePort()
             comPort.PortName = portcom
             comPort.BaudRate = Integer.Parse(BaudRate)
             comPort.Parity = CType([Enum].Parse(GetType(Parity), Parity), Parity)
@@ -49,6 +49,7 @@ Public Class CommManager
             comPort.DataBits = Integer.Parse(DataBits)
             comPort.ReadTimeout = 200
             comPort.Open()
+            reading = True
             reader = New Thread(AddressOf ReadPort) With {.IsBackground = True}
             reader.Start()
         Catch ex As Exception
@@ -56,7 +57,12 @@ Public Class CommManager
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Stops the reading first, so no read reaches the port's handle once it is closed.
+    ''' </summary>
     Public Sub ClosePort()
+        reading = False
+        If reader IsNot Nothing Then reader.Join()
         If comPort.IsOpen Then comPort.Close()
     End Sub
 
@@ -88,7 +94,7 @@ Public Class CommManager
     ''' </summary>
     Private Sub ReadPort()
         Dim bytes(255) As Byte
-        Do While comPort.IsOpen
+        Do While reading
             Try
                 Dim count As Integer = comPort.Read(bytes, 0, bytes.Length)
                 Dim hexText As New StringBuilder()
