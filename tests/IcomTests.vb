@@ -67,8 +67,11 @@ Public Class IcomTests
     End Sub
 
     Private Function PortOpen() As Boolean
-        Dim comm As CommManager = CType(GetType(Form1).GetField("comm", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main), CommManager)
-        Return comm.comPort.IsOpen
+        Return Comm().comPort.IsOpen
+    End Function
+
+    Private Function Comm() As CommManager
+        Return CType(GetType(Form1).GetField("comm", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main), CommManager)
     End Function
 
     ''' <summary>
@@ -83,6 +86,7 @@ Public Class IcomTests
         Click("Button1")
         Click("Button13")
         Find(Of ComboBox)("cboPort").SelectedItem = Port
+        Assert.Equal(Port, Find(Of ComboBox)("cboPort").Text)
     End Sub
 
     Private Sub OpenPort(ByVal ParamArray records() As String)
@@ -150,17 +154,17 @@ Public Class IcomTests
         Find(Of ComboBox)("cboStop").SelectedItem = "Two"
         Find(Of ComboBox)("cboData").SelectedItem = "7"
         Click("cmdOpen")
-        Dim comm As CommManager = CType(GetType(Form1).GetField("comm", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main), CommManager)
-        Assert.True(comm.comPort.IsOpen)
-        Assert.Equal(Port, comm.comPort.PortName)
-        Assert.Equal(4800, comm.comPort.BaudRate)
-        Assert.Equal(IO.Ports.Parity.Even, comm.comPort.Parity)
-        Assert.Equal(IO.Ports.StopBits.Two, comm.comPort.StopBits)
-        Assert.Equal(7, comm.comPort.DataBits)
+        Dim serial As IO.Ports.SerialPort = Comm().comPort
+        Assert.True(serial.IsOpen)
+        Assert.Equal(Port, serial.PortName)
+        Assert.Equal(4800, serial.BaudRate)
+        Assert.Equal(IO.Ports.Parity.Even, serial.Parity)
+        Assert.Equal(IO.Ports.StopBits.Two, serial.StopBits)
+        Assert.Equal(7, serial.DataBits)
         Assert.True(RadioConnected)
         Assert.Equal("Close Port", Find(Of Button)("cmdOpen").Text)
         Click("cmdOpen")
-        Assert.False(comm.comPort.IsOpen)
+        Assert.False(serial.IsOpen)
         Assert.False(RadioConnected)
         Assert.Equal("Open Port", Find(Of Button)("cmdOpen").Text)
     End Sub
