@@ -22,7 +22,7 @@ Public Class CommManager
         Hex
     End Enum
 
-    Public WithEvents comPort As New SerialPort()
+    Public comPort As New SerialPort()
     Private reader As Thread
     Private reading As Boolean
 
