@@ -239,6 +239,20 @@ Public Class IcomTests
     End Sub
 
     <Fact>
+    Public Sub AScanStepsTheReceiverToTheEnd()
+        OpenPort()
+        Find(Of ComboBox)("cbodelay").SelectedItem = "100"
+        Find(Of ComboBox)("cbostep").SelectedItem = "Step 1 KHz"
+        Find(Of TextBox)("txtscanfrom").Text = "7000"
+        Find(Of TextBox)("txtscanto").Text = "7002"
+        Click("Button11")
+        Assert.False(scanrunning)
+        For Each kHz As String In {"7000.00", "7001.00", "7002.00"}
+            Assert.True(WaitFor(Function() Logged("frequency " & kHz & " kHz")), kHz)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub TypedFrequenciesReachTheReceiver()
         OpenPort()
         SendTyped("7050.5")
