@@ -422,6 +422,14 @@ Partial Public Class Form1
             ' Only a TCP command is sent to RFR > SW2  Not reversed
             ' Usually SW2 is sending all commands to the Radio and RFR.
 
+            ' The mode of a station picked in a list goes to the SW2 on a tick of its own, so no
+            ' request of this tick takes txttcpSend before it is sent.
+            If eladmodetosend = True Then
+                eladmodetosend = False
+                sw2setmoderx2(sendeladmode)
+                Exit Sub
+            End If
+
             Timer5.Enabled = False ' Disable the Icom Reading Command
             If Button7.Tag = 0 Then
                 TextBox53.Visible = True ' Display the Icom Mode in Connected mode.

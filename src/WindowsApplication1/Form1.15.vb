@@ -20,6 +20,11 @@ Partial Public Class Form1
     ''' non-numeric port or malformed address raises to the caller.
     ''' </summary>
     Private Sub StartListen()
+        ' The controls belong to the form's thread, so the listener thread hands this on to it.
+        If InvokeRequired Then
+            Invoke(New MethodInvoker(AddressOf StartListen))
+            Exit Sub
+        End If
         txtMessage.Text = vbCrLf + "Wait for Connection..."
         Dim ipendpoint0 As IPEndPoint
         Dim intPort0 As Integer
@@ -28,7 +33,8 @@ Partial Public Class Form1
         myConnect = New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
 
         Try
-            Dim callback As New AsyncCallback(AddressOf ConnectEnd)
+            ' ConnectEnd sets controls too, so it runs on the form's thread.
+            Dim callback As New AsyncCallback(Sub(result) BeginInvoke(New AsyncCallback(AddressOf ConnectEnd), result))
             ' BeginConnect returns at once; whether the link came up is decided in ConnectEnd, so
             ' the labels set below show a pending connection.
             myConnect.BeginConnect(ipendpoint0, callback, myConnect)
@@ -92,7 +98,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ReceiveStart()
-        Dim callback As New AsyncCallback(AddressOf ReceiveData)
+        Dim callback As New AsyncCallback(Sub(result) BeginInvoke(New AsyncCallback(AddressOf ReceiveData), result))
         ' Arms one read of up to 65536 bytes from offset 0, so so2.buffer must be at least that
         ' long. Another read is armed only after the next send completes.
         myConnect.BeginReceive(so2.buffer, 0, 65536, SocketFlags.None, callback, myConnect)

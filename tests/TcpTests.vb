@@ -1,0 +1,307 @@
+Imports System.Diagnostics
+Imports System.Drawing
+Imports System.Net
+Imports System.Net.Sockets
+Imports WindowsApplication1
+
+''' <summary>
+''' The TCP view against the SW2 stand-in (stubs/SW2), which each test starts on a free port and
+''' stops at its end. The stand-in writes each command it reads to its console; the tests read that.
+''' </summary>
+Public Class TcpTests
+
+    Private ReadOnly received As New List(Of String)
+    Private sw2 As Process
+    Private port As Integer
+
+    Private Shared Function FreePort() As Integer
+        Dim probe As New TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        FreePort = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+    End Function
+
+    Private Sub StartSW2()
+        port = FreePort()
+        Dim exe As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(TcpTests).Assembly.Location), "SW2.exe")
+        sw2 = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        AddHandler sw2.OutputDataReceived, Sub(s, e)
+                                               SyncLock received
+                                                   If e.Data IsNot Nothing Then received.Add(e.Data)
+                                               End SyncLock
+                                           End Sub
+        sw2.BeginOutputReadLine()
+        Assert.True(WaitFor(Function() Got("SW2 stand-in listening")))
+    End Sub
+
+    ''' <summary>True once the stand-in has written a line that starts with text.</summary>
+    Private Function Got(ByVal text As String) As Boolean
+        SyncLock received
+            Return received.Exists(Function(line) line.StartsWith(text))
+        End SyncLock
+    End Function
+
+    ''' <summary>Lets the form run until the condition holds, at most ten seconds.</summary>
+    Private Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
+        Dim deadline As Date = Now.AddSeconds(10)
+        While Not condition() And Now < deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Return condition()
+    End Function
+
+    ''' <summary>Opens the TCP view and connects as the user does: 127.0.0.1, the port, [ Connect ].</summary>
+    Private Sub Connect(ByVal main As Form1)
+        main.Button33.PerformClick()
+        main.txtAddress.Text = "127.0.0.1"
+        main.txtPort.Text = port.ToString
+        main.btnListener.PerformClick()
+        Assert.True(WaitFor(Function() tcprunning))
+    End Sub
+
+    ''' <summary>
+    ''' Stops polling and the stand-in first, so the reads the program left waiting end while its
+    ''' form still stands; then closes the program and the small click window (Form2).
+    ''' </summary>
+    Private Sub Finish(ByVal main As Form1)
+        main.Timer5.Enabled = False
+        Settle()
+        If sw2 IsNot Nothing AndAlso Not sw2.HasExited Then
+            sw2.Kill()
+            sw2.WaitForExit()
+        End If
+        Settle()
+        CloseProgram(main)
+        For Each window As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If TypeOf window Is Form2 Then window.Close()
+        Next
+    End Sub
+
+    Private Shared Sub Settle()
+        Dim settled As Date = Now.AddMilliseconds(400)
+        WaitFor(Function() Now > settled)
+    End Sub
+
+    <Fact>
+    Public Sub TheTcpViewConnectsAndDisconnects()
+        StartSW2()
+        Dim main As Form1 = StartProgram()
+        Try
+            Connect(main)
+            Assert.True(main.Panel9.Visible)
+            Assert.True(WaitFor(Function() main.txtMessage.Text.Contains("You are connected.")))
+            Assert.Equal("TCP Connection > RX2 is active.", main.Label131.Text)
+            Assert.Equal("1", main.Label151.Text)
+            Assert.Equal(Color.Red, main.Button33.BackColor)
+
+            Answer(Sub() main.btnClose.PerformClick(), DialogResult.Yes)
+            Assert.Contains("Before close the SW2/DUO Software", Shown(0))
+            Assert.False(tcprunning)
+            Assert.Contains("Disconnected !", main.txtMessage.Text)
+            Assert.Equal("0", main.Label151.Text)
+            Assert.True(WaitFor(Function() Got("disconnected")))
+
+            main.Button33.PerformClick()
+            Assert.False(main.Panel9.Visible)
+        Finally
+            Finish(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SendTakesAFrequencyOrACommandAndTheRequestLabelsFillTheInput()
+        StartSW2()
+        Dim main As Form1 = StartProgram()
+        Try
+            Connect(main)
+            main.Button39.PerformClick()
+            Assert.True(StopTcp)
+            Assert.Equal(Color.Red, main.Button39.BackColor)
+
+            ' A command goes out as typed. Each send arms one read: the first reply ends it,
+            ' [ Receive ] reads the next.
+            main.eladfreqinput.Text = "SR01;FS01;"
+            main.btntcpSend.PerformClick()
+            Assert.True(WaitFor(Function() main.txtMessage.Text.StartsWith("SR011;")))
+            main.btnReceive.PerformClick()
+            Assert.True(WaitFor(Function() main.txtMessage.Text.EndsWith("FS0100000002500;")))
+
+            main.eladfreqinput.Text = "7100"
+            main.btntcpSend.PerformClick()
+            Assert.True(WaitFor(Function() Got("CF0100007100000;")))
+
+            Handle(main, "Label147_Click", EventArgs.Empty)
+            Assert.Equal("CF01;", main.eladfreqinput.Text)
+            main.btntcpSend.PerformClick()
+            Assert.True(WaitFor(Function() main.txtMessage.Text = "CF0100007100000;"))
+
+            Handle(main, "Label149_Click", EventArgs.Empty)
+            main.btntcpSend.PerformClick()
+            Assert.True(WaitFor(Function() main.txtMessage.Text = "MD015; = AM"))
+
+            Handle(main, "Label148_Click", EventArgs.Empty)
+            main.btntcpSend.PerformClick()
+            Assert.True(WaitFor(Function() main.txtMessage.Text = "LF010; RX2 is Un-Locked"))
+
+            main.Button39.PerformClick()
+            Assert.False(StopTcp)
+            Assert.True(main.Timer5.Enabled)
+        Finally
+            Finish(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PollingShowsTheSw2FrequencyAndMode()
+        StartSW2()
+        Dim main As Form1 = StartProgram()
+        Try
+            Connect(main)
+            main.Button33.PerformClick()
+            Assert.True(WaitFor(Function() main.TextBox51.Text = (10000.0).ToString("N2") And main.TextBox53.Text = "AM"))
+            Assert.True(Got("LF011;"))
+        Finally
+            Finish(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheRxSelectionSwitchesTheCommandsAndActivatesTheChosenRx()
+        StartSW2()
+        Dim main As Form1 = StartProgram()
+        Try
+            Connect(main)
+            main.Button33.PerformClick()
+            Handle(main, "Label207_Click", EventArgs.Empty)
+            Assert.True(main.Panel11.Visible)
+            main.ComboBox9.Text = "RX3"
+            main.Button40.PerformClick()
+            Assert.True(WaitFor(Function() Got("SR021;")))
+            Assert.Equal("RX3", main.Label207.Text)
+            main.Button41.PerformClick()
+            Assert.False(main.Panel11.Visible)
+            Assert.True(WaitFor(Function() Got("LF021;")))
+            Assert.True(WaitFor(Function() Got("CF02;")))
+
+            Handle(main, "Button42_Click", EventArgs.Empty)
+            Assert.True(main.Panel11.Visible)
+            Handle(main, "Button42_Click", EventArgs.Empty)
+            Assert.False(main.Panel11.Visible)
+        Finally
+            Finish(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AStationPickedWhileTcpRunsSendsItsFrequencyAndMode()
+        StartSW2()
+        Dim main As Form1 = StartProgram()
+        Try
+            Connect(main)
+            main.Button33.PerformClick()
+            main.ListBox1.Items.Add("  14230.00 Test Station            <USB>")
+            main.ListBox1.SelectedIndex = 0
+            Answer(Sub() Handle(main, "ListBox1_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+            Assert.True(WaitFor(Function() Got("CF0100014230000;") And Got("MD013;")))
+            Assert.True(WaitFor(Function() main.TextBox51.Text = (14230.0).ToString("N2") And main.TextBox53.Text = "USB"))
+        Finally
+            Finish(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheStatusNumberOpensItsGuideAndAsksForTheStep()
+        StartSW2()
+        Dim main As Form1 = StartProgram()
+        Try
+            Connect(main)
+            Handle(main, "Label151_Click", EventArgs.Empty)
+            Assert.True(main.Panel10.Visible)
+            Assert.Equal("1", main.Label159.Text)
+            Assert.Equal("3", main.Label199.Text)
+            Assert.StartsWith("You are connecting RFR with (TCP)", main.TextBox58.Text)
+            Assert.True(WaitFor(Function() main.Label201.Text = (2.5).ToString & " KHz"))
+
+            Handle(main, "Label180_Click", EventArgs.Empty)
+            Assert.Equal("1", main.Label199.Text)
+            Handle(main, "Label179_Click", EventArgs.Empty)
+            Assert.False(main.Panel10.Visible)
+            Handle(main, "Label209_Click", EventArgs.Empty)
+            Assert.True(main.Panel10.Visible)
+        Finally
+            Finish(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub IcomAndSw2ButtonsSwitchOnOnlyWithTheirLinks()
+        Dim pty As Process = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=/dev/ttyUSB8 pty,raw,echo=0,link=/tmp/ttyUSB8peer") With {.UseShellExecute = False})
+        WaitFor(Function() IO.File.Exists("/dev/ttyUSB8"))
+        StartSW2()
+        Dim main As Form1 = StartProgram()
+        Try
+            Dim ports As ComboBox = CType(main.Controls.Find("cboPort", True)(0), ComboBox)
+            Assert.Contains("/dev/ttyUSB8", ports.Items.Cast(Of String))
+            Connect(main)
+            Answer(Sub() main.Button29.PerformClick())
+            Assert.Equal("TCP + (Icom) the COM/SerialPort (RS-232) (COM1....) must be connected.", Shown.Single())
+            Answer(Sub() main.Button37.PerformClick())
+            Assert.Equal("TCP AND OmniRig must be ON-Line / Active.", Shown.Single())
+
+            ports.SelectedItem = "/dev/ttyUSB8"
+            Answer(Sub() Handle(main, "cmdOpen_Click", EventArgs.Empty))
+            Assert.True(RadioConnected)
+            main.TextBox57.Text = "/dev/ttyUSB8"
+            Answer(Sub() Handle(main, "Button36_Click", EventArgs.Empty), DialogResult.Yes)
+            Answer(Sub() main.Button29.PerformClick())
+            Assert.Empty(Shown)
+            Assert.True(SendSW2FreqToIcom)
+            Answer(Sub() main.Button39.PerformClick())
+            Assert.Equal("Close the [ < Icom ] + [ > SW2 ] Button.", Shown.Single())
+            main.Button29.PerformClick()
+            Assert.False(SendSW2FreqToIcom)
+            Answer(Sub() Handle(main, "cmdOpen_Click", EventArgs.Empty))
+
+            Answer(Sub() Handle(main, "Button32_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)), DialogResult.Yes)
+            Assert.True(omnirigstatusOK)
+            Answer(Sub() main.Button37.PerformClick())
+            Assert.Empty(Shown)
+            Assert.True(sendfinetunedfreqtosw2)
+            Assert.Equal(Color.Red, main.Button37.BackColor)
+            main.Button37.PerformClick()
+            Assert.False(sendfinetunedfreqtosw2)
+        Finally
+            Finish(main)
+            ' SIGTERM, so that socat removes its links.
+            Process.Start("kill", pty.Id.ToString).WaitForExit()
+            pty.WaitForExit()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WithoutALinkTheTcpButtonsSayWhatIsMissing()
+        port = FreePort()
+        Dim main As Form1 = StartProgram()
+        Try
+            main.Button33.PerformClick()
+            main.btnReceive.PerformClick()
+            Assert.Contains("TCP is not connected. Start the Server first.", main.txtMessage.Text)
+            main.eladfreqinput.Text = "7100"
+            main.btntcpSend.PerformClick()
+            Assert.Contains("Connection failed. Server must be connected first.", main.txtMessage.Text)
+            Answer(Sub() Handle(main, "Button40_Click", EventArgs.Empty))
+            Assert.Equal("TCP is not connected.", Shown.Single())
+
+            main.txtAddress.Text = "127.0.0.1"
+            main.txtPort.Text = port.ToString
+            main.btnListener.PerformClick()
+            Assert.True(WaitFor(Function() main.txtMessage.Text.Contains("Connection Failed. Server must be opened first.")))
+            Assert.False(tcprunning)
+            Assert.Equal("0", main.Label151.Text)
+        Finally
+            Finish(main)
+        End Try
+    End Sub
+
+End Class
