@@ -153,6 +153,29 @@ Public Class TcpTests
     End Sub
 
     <Fact>
+    Public Sub AScanWithTheEladOptionSendsEachFrequencyToTheSw2()
+        StartSW2()
+        Dim main As Form1 = StartProgram()
+        Try
+            Answer(Sub() main.Button1.PerformClick())
+            Connect(main)
+            main.Button33.PerformClick()
+            main.Button13.PerformClick()
+            main.cbodelay.SelectedItem = "100"
+            main.cbostep.SelectedItem = "Step 1 KHz"
+            Answer(Sub() main.cbxscanelad.Checked = True)
+            main.txtscanfrom.Text = "7000"
+            main.txtscanto.Text = "7002"
+            Answer(Sub() main.Button11.PerformClick())
+            For Each hz As String In {"00007000000", "00007001000", "00007002000"}
+                Assert.True(WaitFor(Function() Got("CF01" & hz & ";")), hz)
+            Next
+        Finally
+            Finish(main)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PollingShowsTheSw2FrequencyAndMode()
         StartSW2()
         Dim main As Form1 = StartProgram()

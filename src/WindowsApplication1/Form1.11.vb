@@ -478,7 +478,9 @@ Partial Public Class Form1
                     If freqstr <> hldeladmode Then hldeladmode = freqstr
                 End If
             Else ' ####### SEND MODE REQUEST to the SW2-ELAD-DUO  ########
-                If freqstr <> hldeladmode Then ' Read elad mode and 
+                ' Asked after a frequency reply only, so one request goes out a tick and two
+                ' replies never arrive in one read, which no branch here could take apart.
+                If freqstr <> hldeladmode And freqstr.Contains(RXFreqSet) Then ' Read elad mode and 
                     'Request the MODE to the DUO RX2 receiver.
                     txttcpSend.Text = RXModeRequest
                     Dim trd_req2 As New Thread(AddressOf SendStart)
