@@ -17,34 +17,6 @@ Public Class ImportTests
         Return main
     End Function
 
-    ''' <summary>
-    ''' Runs the step; the file dialog it shows gets the file name typed and Open clicked, as a user
-    ''' does; message boxes get the answers.
-    ''' </summary>
-    Private Shared Sub Pick(ByVal stepToRun As Action, ByVal fileName As String, ByVal ParamArray answers() As DialogResult)
-        Dim timer As New Timer With {.Interval = 30}
-        Dim tries As Integer = 0
-        AddHandler timer.Tick,
-            Sub()
-                For Each dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    If dialog.Visible AndAlso dialog.GetType().FullName.EndsWith("+DialogForm") Then
-                        tries += 1
-                        ' A name the dialog does not take is cancelled, so the test fails instead of waiting.
-                        If tries > 10 Then dialog.DialogResult = DialogResult.Cancel : Exit Sub
-                        dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = fileName
-                        dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
-                    End If
-                Next
-            End Sub
-        timer.Start()
-        Try
-            Answer(stepToRun, answers)
-        Finally
-            timer.Stop()
-            timer.Dispose()
-        End Try
-    End Sub
-
     Private Shared Function Box(ByVal main As Form1, ByVal n As Integer) As TextBox
         Return CType(main.Controls.Find("TextBox" & n.ToString, True)(0), TextBox)
     End Function
@@ -90,7 +62,7 @@ Public Class ImportTests
         Dim main As Form1 = StartImport()
         Try
             ' Only the name is typed: the dialog opens in the Work Folder.
-            Pick(Sub() main.Button14.PerformClick(), "Example_dB.txt")
+            PickFile(Sub() main.Button14.PerformClick(), "Example_dB.txt")
             Assert.StartsWith("Selected: ", Shown(0))
             Assert.Equal("Example_dB", main.TextBox49.Text)
             Assert.EndsWith("Work Folder/Example_dB.txt", yourdbfilepath)
@@ -107,8 +79,8 @@ Public Class ImportTests
         Dim folder As String = Directory.GetCurrentDirectory()
         Dim dbpath As String
         Try
-            Pick(Sub() main.Button19.PerformClick(), "Example_by_Delimiter.cfg")
-            Pick(Sub() main.Button14.PerformClick(), "Example_dB.txt")
+            PickFile(Sub() main.Button19.PerformClick(), "Example_by_Delimiter.cfg")
+            PickFile(Sub() main.Button14.PerformClick(), "Example_dB.txt")
             dbpath = yourdbfilepath
             main.RadioButton2.Checked = True
             For n As Integer = 17 To 48
@@ -132,7 +104,7 @@ Public Class ImportTests
         main = StartImport()
         Try
             File.Copy(Path.Combine(folder, "Work Folder", "Trip.cfg"), Path.Combine("Work Folder", "Trip.cfg"))
-            Pick(Sub() main.Button19.PerformClick(), "Trip.cfg")
+            PickFile(Sub() main.Button19.PerformClick(), "Trip.cfg")
             Assert.Equal(";", main.TextBox16.Text)
             Assert.False(main.RadioButton1.Checked)
             Assert.True(main.RadioButton2.Checked)
@@ -153,12 +125,12 @@ Public Class ImportTests
     Public Sub TestTranslatesTheTestRecordByDivisorAndByPositions()
         Dim main As Form1 = StartImport()
         Try
-            Pick(Sub() main.Button19.PerformClick(), "Example_by_Delimiter.cfg")
+            PickFile(Sub() main.Button19.PerformClick(), "Example_by_Delimiter.cfg")
             Answer(Sub() main.Button22.PerformClick(), DialogResult.Yes)
             Assert.Equal({FirstRecord}, main.ListBox1.Items.Cast(Of String))
 
             main.ListBox1.Items.Clear()
-            Pick(Sub() main.Button19.PerformClick(), "Example_by_Position.cfg")
+            PickFile(Sub() main.Button19.PerformClick(), "Example_by_Position.cfg")
             Answer(Sub() main.Button22.PerformClick(), DialogResult.Yes)
             Assert.Equal({FirstRecord}, main.ListBox1.Items.Cast(Of String))
         Finally
@@ -170,12 +142,12 @@ Public Class ImportTests
     Public Sub TestShowsTheMessageOfABadFrequencyOrPosition()
         Dim main As Form1 = StartImport()
         Try
-            Pick(Sub() main.Button19.PerformClick(), "Example_by_Delimiter.cfg")
+            PickFile(Sub() main.Button19.PerformClick(), "Example_by_Delimiter.cfg")
             main.dbrecord.Text = "7O5O;Radio Example One"
             Answer(Sub() main.Button22.PerformClick(), DialogResult.Yes, DialogResult.OK, DialogResult.No)
             Assert.StartsWith("Your Frequency is the wrong type.", Shown(1))
 
-            Pick(Sub() main.Button19.PerformClick(), "Example_by_Position.cfg")
+            PickFile(Sub() main.Button19.PerformClick(), "Example_by_Position.cfg")
             Box(main, 18).Text = "31,11"
             Answer(Sub() main.Button22.PerformClick(), DialogResult.Yes)
             Assert.Equal("The 'End-Position' can't be less or equal the 'Start-Position'. Field No: 2", Shown(1))
@@ -191,8 +163,8 @@ Public Class ImportTests
     Public Sub TranslateTranslatesTheWholeFileIntoList1()
         Dim main As Form1 = StartImport()
         Try
-            Pick(Sub() main.Button19.PerformClick(), "Example_by_Delimiter.cfg")
-            Pick(Sub() main.Button14.PerformClick(), "Example_dB.txt")
+            PickFile(Sub() main.Button19.PerformClick(), "Example_by_Delimiter.cfg")
+            PickFile(Sub() main.Button14.PerformClick(), "Example_dB.txt")
             Answer(Sub() main.Button20.PerformClick())
             Assert.Equal(3, main.ListBox1.Items.Count)
             Assert.Equal("3", main.Label15.Text)
@@ -212,7 +184,7 @@ Public Class ImportTests
             File.WriteAllLines("Frequency.txt", header)
             Answer(Sub() main.Button1.PerformClick())
             Handle(main, "Label35_Click", EventArgs.Empty)
-            Pick(Sub() main.Button19.PerformClick(), "Example_by_Delimiter.cfg")
+            PickFile(Sub() main.Button19.PerformClick(), "Example_by_Delimiter.cfg")
             Answer(Sub() main.Button22.PerformClick(), DialogResult.Yes)
 
             Answer(Sub() main.Button21.PerformClick(), DialogResult.OK, DialogResult.Yes)

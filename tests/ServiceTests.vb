@@ -60,7 +60,7 @@ Public Class ServiceTests
             Assert.Equal({"Executable not existing/not selected. Pls. R-click on same Button and select your Program."}, Shown)
             For Each exec As Button In {main.Button23, main.Button28}
                 Dim program As String = Recorder(exec.Name)
-                PickFile(program, Sub() MouseUp(exec, MouseButtons.Right))
+                PickFile(Sub() MouseUp(exec, MouseButtons.Right), program)
                 MouseUp(exec, MouseButtons.Left)
                 ' Started once on picking, once by the left click.
                 Assert.Equal(2, Started(exec.Name, 2).Count)
@@ -143,30 +143,5 @@ Friend Module UserActions
         Return lines
     End Function
 
-    ''' <summary>Runs the step and, in the file dialog it opens, types the file name and clicks Open.</summary>
-    Public Sub PickFile(ByVal file As String, ByVal stepToRun As Action)
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick,
-            Sub()
-                For Each dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso f.Text = "Open").ToList()
-                    dialog.Controls.OfType(Of ComboBox).First(Function(box) box.Text = "").Text = file
-                    dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
-                Next
-            End Sub
-        timer.Start()
-        Try
-            Answer(stepToRun)
-        Finally
-            timer.Dispose()
-        End Try
-    End Sub
-
-    Public Function CommandLine(ByVal id As Integer) As String
-        Try
-            Return File.ReadAllText("/proc/" & id & "/cmdline").Replace(ChrW(0), " ").Trim()
-        Catch ex As IOException
-            Return ""
-        End Try
-    End Function
 
 End Module

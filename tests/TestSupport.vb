@@ -39,9 +39,52 @@ Public Module TestSupport
         Return main
     End Function
 
-    ''' <summary>Closes the program as the user does; its closing questions get the answers.</summary>
+    ''' <summary>
+    ''' Closes the program as the user does; its closing questions get the answers. The Notepad
+    ''' windows it opened are closed too.
+    ''' </summary>
     Public Sub CloseProgram(ByVal main As Form1, ByVal ParamArray answers() As DialogResult)
         Answer(Sub() main.Close(), answers)
+        For Each notepad As Process In Process.GetProcesses().Where(Function(p) CommandLine(p.Id).Contains("Notepad.exe "))
+            notepad.Kill()
+        Next
+    End Sub
+
+    ''' <summary>The command line a process was started with ("" once it is gone).</summary>
+    Public Function CommandLine(ByVal id As Integer) As String
+        Try
+            Return File.ReadAllText("/proc/" & id & "/cmdline").Replace(ChrW(0), " ").Trim()
+        Catch ex As IOException
+            Return ""
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Runs the step; the file dialog it shows gets the file name typed and Open clicked, as a user
+    ''' does; message boxes get the answers.
+    ''' </summary>
+    Public Sub PickFile(ByVal stepToRun As Action, ByVal fileName As String, ByVal ParamArray answers() As DialogResult)
+        Dim timer As New Timer With {.Interval = 30}
+        Dim tries As Integer = 0
+        AddHandler timer.Tick,
+            Sub()
+                For Each dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If dialog.Visible AndAlso dialog.GetType().FullName.EndsWith("+DialogForm") Then
+                        tries += 1
+                        ' A name the dialog does not take is cancelled, so the test fails instead of waiting.
+                        If tries > 10 Then dialog.DialogResult = DialogResult.Cancel : Exit Sub
+                        dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = fileName
+                        dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        Try
+            Answer(stepToRun, answers)
+        Finally
+            timer.Stop()
+            timer.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
