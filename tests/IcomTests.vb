@@ -47,17 +47,6 @@ Public Class IcomTests
         End SyncLock
     End Function
 
-    ''' <summary>Lets the form run (timers, the port's answers) until the condition holds.</summary>
-    Private Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal ms As Integer = 5000) As Boolean
-        Dim until As DateTime = DateTime.Now.AddMilliseconds(ms)
-        Do Until condition()
-            If DateTime.Now > until Then Return False
-            Application.DoEvents()
-            Thread.Sleep(10)
-        Loop
-        Return True
-    End Function
-
     Private Function Find(Of T As Control)(ByVal name As String) As T
         Return CType(main.Controls.Find(name, True)(0), T)
     End Function

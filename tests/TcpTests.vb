@@ -41,16 +41,6 @@ Public Class TcpTests
         End SyncLock
     End Function
 
-    ''' <summary>Lets the form run until the condition holds, at most ten seconds.</summary>
-    Private Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
-        Dim deadline As Date = Now.AddSeconds(10)
-        While Not condition() And Now < deadline
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-        Return condition()
-    End Function
-
     ''' <summary>Opens the TCP view and connects as the user does: 127.0.0.1, the port, [ Connect ].</summary>
     Private Sub Connect(ByVal main As Form1)
         main.Button33.PerformClick()

@@ -121,6 +121,17 @@ Public Module TestSupport
         Return box.Text
     End Function
 
+    ''' <summary>Lets the form run (its timers, answers from threads) until the condition holds.</summary>
+    Public Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal ms As Integer = 10000) As Boolean
+        Dim deadline As DateTime = DateTime.Now.AddMilliseconds(ms)
+        Do Until condition()
+            If DateTime.Now > deadline Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Return True
+    End Function
+
     ''' <summary>Calls one of the form's own handlers by name.</summary>
     Public Sub Handle(ByVal target As Object, ByVal handler As String, ByVal e As EventArgs)
         target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, New Object() {target, e})
