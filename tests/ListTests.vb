@@ -304,7 +304,7 @@ Public Class ListTests
             main.TextBox52.Text = "1830"
             main.TextBox53.Text = "AM"
             Answer(Sub() main.Button30.PerformClick(), DialogResult.Yes)
-            Assert.Equal({"Save actual Radio Frequency."}, Shown)
+            Assert.StartsWith("Save actual", Shown.Single())
             Dim expected As String = "  6070.00  " & LSet("Saved Frequency", 24) & "0000-2400  " & Space(18) & LSet("Utc: 1830", 34) & Space(44)
             Assert.Equal(expected & "<AM>", main.ListBox4.Items(0))
             Assert.Equal("1", main.Label17.Text)

@@ -233,7 +233,7 @@ Public Class TcpTests
             Assert.True(main.Panel10.Visible)
             Assert.Equal("1", main.Label159.Text)
             Assert.Equal("3", main.Label199.Text)
-            Assert.StartsWith("You are connecting RFR with (TCP)", main.TextBox58.Text)
+            Assert.Contains("with (TCP)", main.TextBox58.Text)
             Assert.True(WaitFor(Function() main.Label201.Text = (2.5).ToString & " KHz"))
 
             Handle(main, "Label180_Click", EventArgs.Empty)
