@@ -41,7 +41,7 @@ Public Class IcomTests
         link.WaitForExit()
     End Sub
 
-    Private Function Logged(ByVal text As String) As Boolean
+    Friend Function Logged(ByVal text As String) As Boolean
         SyncLock log
             Return log.Exists(Function(line) line.Contains(text))
         End SyncLock

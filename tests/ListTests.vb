@@ -301,17 +301,20 @@ Public Class ListTests
         Try
             ' The frequency box shows kHz as the program writes it: N2 in the current culture.
             main.TextBox51.Text = (6070.0).ToString("N2")
-            main.TextBox52.Text = "1830"
             main.TextBox53.Text = "AM"
+            Assert.True(WaitFor(Function() main.TextBox52.Text <> "-"))
             Answer(Sub() main.Button30.PerformClick(), DialogResult.Yes)
             Assert.StartsWith("Save actual", Shown.Single())
-            Dim expected As String = "  6070.00  " & LSet("Saved Frequency", 24) & "0000-2400  " & Space(18) & LSet("Utc: 1830", 34) & Space(44)
+            ' The row carries the UTC time the box showed (Timer4), a second or two ago at most.
+            Dim utc As String = CStr(main.ListBox4.Items(0)).Substring(69, 8)
+            Assert.Contains(utc, {0, 1, 2}.Select(Function(s) Date.UtcNow.AddSeconds(-s).ToString("HH:mm:ss")))
+            Dim expected As String = "  6070.00  " & LSet("Saved Frequency", 24) & "0000-2400  " & Space(18) & LSet("Utc: " & utc, 34) & Space(44)
             Assert.Equal(expected & "<AM>", main.ListBox4.Items(0))
             Assert.Equal("1", main.Label17.Text)
 
             main.TextBox53.Text = "CW/N"
             Answer(Sub() Handle(main, "Button43_Click", EventArgs.Empty), DialogResult.Yes)
-            Assert.Equal(expected & "<CW Narrow>", main.ListBox4.Items(1))
+            Assert.Equal(expected & "<CW Narrow>", CStr(main.ListBox4.Items(1)).Remove(69, 8).Insert(69, utc))
 
             main.TextBox51.Text = "-"
             Answer(Sub() main.Button30.PerformClick(), DialogResult.Yes)

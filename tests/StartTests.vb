@@ -18,4 +18,16 @@ Public Class StartTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TheUtcBoxShowsTheTimeAndMovesOnEachSecond()
+        Dim main As Form1 = StartProgram()
+        Try
+            Assert.True(WaitFor(Function() main.TextBox52.Text = Date.UtcNow.ToString("HH:mm:ss")))
+            Dim first As String = main.TextBox52.Text
+            Assert.True(WaitFor(Function() main.TextBox52.Text <> first And main.TextBox52.Text = Date.UtcNow.ToString("HH:mm:ss"), 2000))
+        Finally
+            CloseProgram(main)
+        End Try
+    End Sub
+
 End Class

@@ -248,47 +248,77 @@ Public Class TcpTests
     End Sub
 
     <Fact>
-    Public Sub IcomAndSw2ButtonsSwitchOnOnlyWithTheirLinks()
-        Dim pty As Process = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=/dev/ttyUSB8 pty,raw,echo=0,link=/tmp/ttyUSB8peer") With {.UseShellExecute = False})
-        WaitFor(Function() IO.File.Exists("/dev/ttyUSB8"))
+    Public Sub IcomSwitchesOnWithTheSerialPortAndSendsTheSw2FrequencyToTheIcom()
+        StartSW2()
+        Using receiver As New IcomTests()
+            Dim main As Form1 = StartProgram()
+            Try
+                Answer(Sub() main.Button1.PerformClick())
+                Connect(main)
+                Answer(Sub() main.Button29.PerformClick())
+                Assert.Equal("TCP + (Icom) the COM/SerialPort (RS-232) (COM1....) must be connected.", Shown.Single())
+
+                main.Button33.PerformClick()
+                main.Button13.PerformClick()
+                CType(main.Controls.Find("cboPort", True)(0), ComboBox).SelectedItem = "/dev/ttyUSB9"
+                Answer(Sub() Handle(main, "cmdOpen_Click", EventArgs.Empty))
+                Assert.True(RadioConnected)
+                main.TextBox57.Text = "/dev/ttyUSB9"
+                Answer(Sub() Handle(main, "Button36_Click", EventArgs.Empty), DialogResult.Yes)
+                main.Button33.PerformClick()
+                Answer(Sub() main.Button29.PerformClick())
+                Assert.Empty(Shown)
+                Assert.True(SendSW2FreqToIcom)
+                ' Another client of the SW2 moves its frequency; the Icom follows.
+                Using other As New TcpClient("127.0.0.1", port)
+                    other.GetStream().Write(System.Text.Encoding.ASCII.GetBytes("CF0100009650000;"), 0, 16)
+                    Assert.True(WaitFor(Function() receiver.Logged("frequency 9650.00 kHz")))
+                End Using
+                Answer(Sub() main.Button39.PerformClick())
+                Assert.Equal("Close the [ < Icom ] + [ > SW2 ] Button.", Shown.Single())
+                main.Button29.PerformClick()
+                Assert.False(SendSW2FreqToIcom)
+                Answer(Sub() Handle(main, "cmdOpen_Click", EventArgs.Empty))
+            Finally
+                Finish(main)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Sw2SwitchesOnWithOmniRigAndSendsTheRadiosFrequencyAndModeToTheSw2()
         StartSW2()
         Dim main As Form1 = StartProgram()
         Try
-            Dim ports As ComboBox = CType(main.Controls.Find("cboPort", True)(0), ComboBox)
-            Assert.Contains("/dev/ttyUSB8", ports.Items.Cast(Of String))
+            Answer(Sub() main.Button1.PerformClick())
             Connect(main)
-            Answer(Sub() main.Button29.PerformClick())
-            Assert.Equal("TCP + (Icom) the COM/SerialPort (RS-232) (COM1....) must be connected.", Shown.Single())
             Answer(Sub() main.Button37.PerformClick())
             Assert.Equal("TCP AND OmniRig must be ON-Line / Active.", Shown.Single())
 
-            ports.SelectedItem = "/dev/ttyUSB8"
-            Answer(Sub() Handle(main, "cmdOpen_Click", EventArgs.Empty))
-            Assert.True(RadioConnected)
-            main.TextBox57.Text = "/dev/ttyUSB8"
-            Answer(Sub() Handle(main, "Button36_Click", EventArgs.Empty), DialogResult.Yes)
-            Answer(Sub() main.Button29.PerformClick())
-            Assert.Empty(Shown)
-            Assert.True(SendSW2FreqToIcom)
-            Answer(Sub() main.Button39.PerformClick())
-            Assert.Equal("Close the [ < Icom ] + [ > SW2 ] Button.", Shown.Single())
-            main.Button29.PerformClick()
-            Assert.False(SendSW2FreqToIcom)
-            Answer(Sub() Handle(main, "cmdOpen_Click", EventArgs.Empty))
-
             Answer(Sub() Handle(main, "Button32_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)), DialogResult.Yes)
-            Assert.True(omnirigstatusOK)
             Answer(Sub() main.Button37.PerformClick())
             Assert.Empty(Shown)
-            Assert.True(sendfinetunedfreqtosw2)
             Assert.Equal(Color.Red, main.Button37.BackColor)
+            main.Button33.PerformClick()
+            main.Button13.PerformClick()
+            ' The radio's mode from the mode box, and Manual Freq input in kHz, go to the SW2; its
+            ' replies do not tune the radio back.
+            CType(main.Controls.Find("cwmode", True)(0), RadioButton).Checked = True
+            main.ComboBox1.SelectedItem = "LSB"
+            For Each khz As String In {"7050", "7100"}
+                main.txtSend.Text = khz
+                CType(main.Controls.Find("btnsendfreq", True)(0), Button).PerformClick()
+                Assert.True(WaitFor(Function() Got("CF010000" & khz & "000;")), khz)
+                Settle()
+                F9.getrigfreq()
+                Assert.Equal(khz & "000", omnifreq)
+            Next
+            Assert.True(WaitFor(Function() Got("MD014;")))
+            main.Button33.PerformClick()
             main.Button37.PerformClick()
             Assert.False(sendfinetunedfreqtosw2)
         Finally
             Finish(main)
-            ' SIGTERM, so that socat removes its links.
-            Process.Start("kill", pty.Id.ToString).WaitForExit()
-            pty.WaitForExit()
         End Try
     End Sub
 

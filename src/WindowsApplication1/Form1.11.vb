@@ -296,11 +296,14 @@ Partial Public Class Form1
             SendSW2FreqToIcom = False 'sendfrequency
             Button29.BackColor = Color.MidnightBlue
             Button29.Tag = 0
+            Timer5.Enabled = False
         Else
             If RadioConnected = True And eladsd2 = False And omnirigstatusOK = False And tcprunning = True And serialportconnected = cboPort.Text Then
                 SendSW2FreqToIcom = True 'sendfrequency
                 Button29.BackColor = Color.Red
                 Button29.Tag = 1
+                ' With the serial port open only Timer3 runs; Timer5 polls the SW2 while this is on.
+                If StopTcp = False Then Timer5.Enabled = True
             Else
                 MsgBox("TCP + (Icom) the COM/SerialPort (RS-232) (COM1....) must be connected.")
             End If
@@ -322,6 +325,10 @@ Partial Public Class Form1
         End If
     End Sub
 
+
+    Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
+        TextBox52.Text = DateTime.UtcNow.ToString("HH:mm:ss")
+    End Sub
 
     Private Sub Timer6_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer6.Tick
         Dim st As String
@@ -422,7 +429,7 @@ Partial Public Class Form1
             End If
         End If
 
-        If scanrunning = False And RadioConnected = False And tcprunning = True Then ' Goal>TCP active + NOT reading data from Com.Port and Radio. 
+        If scanrunning = False And (RadioConnected = False Or SendSW2FreqToIcom = True) And tcprunning = True Then ' Goal>TCP active + NOT reading data from Com.Port and Radio, unless [ < Icom ] is on.
             ' Read frequency Using TCP (Elad SW2) and send freq and Mode to the RFR.
             ' Only a TCP command is sent to RFR > SW2  Not reversed
             ' Usually SW2 is sending all commands to the Radio and RFR.
@@ -433,6 +440,20 @@ Partial Public Class Form1
                 eladmodetosend = False
                 sw2setmoderx2(sendeladmode)
                 Exit Sub
+            End If
+
+            ' [ > SW2 ]: a changed radio frequency goes to the SW2 on a tick of its own, and its
+            ' mode on the next.
+            If sendfinetunedfreqtosw2 = True And omnirigstatusOK = True Then
+                F9.getrigfreq()
+                If omnihldfreq <> omnifreq Then
+                    omnihldfreq = omnifreq
+                    F9.ReadOmnirigMode()
+                    sendeladmode = translateicommodetoelad(omnirigmode)
+                    eladmodetosend = sendeladmode <> ""
+                    sw2sendfreqrx2(RXFreqSet & Mid("00000000000", 1, 11 - Len(omnifreq)) & omnifreq & ";")
+                    Exit Sub
+                End If
             End If
 
             Timer5.Enabled = False ' Disable the Icom Reading Command
@@ -462,7 +483,9 @@ Partial Public Class Form1
 
                     Dim frqdbl As Double
                     frqdbl = Val(freqstr) * 1000
-                    F9.SetFreq(frqdbl)
+                    ' With [ > SW2 ] on the radio leads, and [ < Icom ] sends the frequency on to the Icom.
+                    If sendfinetunedfreqtosw2 = False Then F9.SetFreq(frqdbl)
+                    If SendSW2FreqToIcom = True Then SendHexStr(freqstr)
                     TextBox51.Text = ((frqdbl) / 1000).ToString("N2")
                 End If
             Else ' ####### SEND Frequency request to the ElADSW2/DUO ########

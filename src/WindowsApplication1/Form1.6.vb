@@ -743,7 +743,8 @@ Partial Public Class Form1
 
         ElseIf eladsd2 = False And omnirigstatusOK And RadioConnected = False Then
 
-            Dim frqtoicom As Double = Val(txtSend.Text)
+            ' The typed kHz to Hz, as for a station pick.
+            Dim frqtoicom As Double = Val(txtSend.Text) * 1000
 
             F9.SetFreq(frqtoicom)
 
