@@ -195,6 +195,7 @@ Public Class IcomTests
         Assert.True(WaitFor(Function() Logged("mode FM Narrow")))
         Find(Of RadioButton)("cwmode").Checked = True
         modes.SelectedItem = "LSB"
+        Assert.Equal("FE FE 4A E0 06 00 01 FD", Find(Of TextBox)("txtOut").Text)
         Assert.True(WaitFor(Function() Logged("mode LSB")))
         Find(Of RadioButton)("attmode").Checked = True
         modes.SelectedItem = "ATT 20 dB"
@@ -261,9 +262,9 @@ Public Class IcomTests
         Find(Of ListBox)("ListBox2").Items.Add(Record("5000.25", "Station D", "<USB>").Replace("_", ""))
         Pick("ListBox2", "5000.25", False)
         Assert.True(WaitFor(Function() Logged("frequency 5000.25 kHz, mode USB")))
-        Find(Of ListBox)("ListBox4").Items.Add(Record("576.00", "Station E", "<CW>").Replace("_", ""))
+        Find(Of ListBox)("ListBox4").Items.Add(Record("576.00", "Station E", "<LSB>").Replace("_", ""))
         Pick("ListBox4", "576.00", True)
-        Assert.True(WaitFor(Function() Logged("frequency 576.00 kHz, mode CW")))
+        Assert.True(WaitFor(Function() Logged("frequency 576.00 kHz, mode LSB")))
         Pick("ListBox1", "6070.00", False)
         Assert.Equal("Mode data like <CW Narrow> not correct in List 1 dBase. Open [Input] then L-click on ITEM and correct.", Shown.Single())
     End Sub
@@ -313,6 +314,36 @@ Public Class IcomTests
         meter.DrawToBitmap(picture, New Rectangle(0, 0, meter.Width, meter.Height))
         Assert.Equal(Color.Yellow.ToArgb(), picture.GetPixel(meter.Width \ 2, meter.Height \ 2).ToArgb())
         Assert.Equal(Color.Black.ToArgb(), picture.GetPixel(meter.Width - 3, meter.Height \ 2).ToArgb())
+        ' With the radio off the S-meter reads 0 each time, and the frequency reading (Timer5)
+        ' goes on between the reads.
+        Find(Of RadioButton)("radioonoff").Checked = True
+        Answer(Sub() Find(Of ComboBox)("ComboBox1").SelectedItem = "Radio off", DialogResult.Yes)
+        Assert.True(WaitFor(Function() smetervalue = 0))
+        Dim settled As Date = Now.AddMilliseconds(500)
+        WaitFor(Function() Now > settled)
+        Assert.True(WaitFor(Function() main.Timer5.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub EladWithOmniRigTunesTheRigToTheReceiversFrequencyAndMode()
+        OpenPort()
+        SendTyped("7050.5")
+        Find(Of RadioButton)("fmmode").Checked = True
+        Click("cmdOpen")
+        Answer(Sub() Handle(main, "Button32_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)), DialogResult.Yes)
+        Assert.True(omnirigstatusOK)
+        Click("cmdOpen")
+        Click("Button31")
+        Assert.True(WaitFor(Function()
+                                F9.getrigfreq()
+                                Return omnifreq = "7050500"
+                            End Function))
+        F9.ReadOmnirigMode()
+        Assert.Equal("FM", omnirigmode)
+        ' Omni-Rig stays open while the ELAD link is; the clock (Timer4) runs on.
+        Answer(Sub() Handle(main, "Button32_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+        Assert.Equal("The [ELAD SW2 / DUO] connection must be closed before disconnecting Omni-Rig.", Shown.Single())
+        Assert.True(main.Timer4.Enabled)
     End Sub
 
     <Fact>

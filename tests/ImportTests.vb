@@ -171,6 +171,24 @@ Public Class ImportTests
             Assert.Equal(FirstRecord, main.ListBox1.Items(0))
             Assert.StartsWith("  9410.50  Example Coast Radio ", main.ListBox1.Items(1))
             Assert.StartsWith(" 15400.00  World Example Radio ", main.ListBox1.Items(2))
+
+            ' A field number that cannot be read stops the translation; the next one runs again.
+            Box(main, 25).Text = "99999999999"
+            Answer(Sub() main.Button20.PerformClick())
+            Assert.Contains("Translation Error. Did you Click the [ OPEN ] Button ?", Shown)
+            Box(main, 25).Text = "1"
+            Answer(Sub() main.Button20.PerformClick())
+            Assert.Equal(3, main.ListBox1.Items.Count)
+
+            ' By position, a record too short for its fields is left out when the user goes on.
+            Dim records() As String = File.ReadAllLines(yourdbfilepath)
+            File.WriteAllLines(Path.Combine("Work Folder", "Short_dB.txt"), {records(0), "9410,5   ;Example Coast Radio", records(2)})
+            PickFile(Sub() main.Button19.PerformClick(), "Example_by_Position.cfg")
+            PickFile(Sub() main.Button14.PerformClick(), "Short_dB.txt")
+            Answer(Sub() main.Button20.PerformClick(), DialogResult.OK, DialogResult.OK, DialogResult.Yes)
+            Assert.Equal(2, main.ListBox1.Items.Count)
+            Assert.Equal(FirstRecord, main.ListBox1.Items(0))
+            Assert.StartsWith(" 15400.00  World Example Radio ", main.ListBox1.Items(1))
         Finally
             CloseProgram(main)
         End Try

@@ -209,6 +209,14 @@ Public Class ListTests
             Assert.Equal(expected, Records().Last())
             Assert.Equal(expected, Shown(1))
             Assert.Equal(8, Records().Length)
+
+            ' Editing another station without a reload keeps the one just added.
+            Answer(Sub() main.Button7.PerformClick())
+            Pick(main, "6070.00")
+            main.TextBox6.Text = "CFRX Toronto"
+            Answer(Sub() main.Button8.PerformClick(), DialogResult.Yes)
+            Assert.Equal(8, Records().Length)
+            Assert.Contains(expected.Replace("_", ""), Records())
         Finally
             CloseProgram(main)
         End Try
@@ -230,6 +238,7 @@ Public Class ListTests
 
             Assert.Contains("Frequency Field is empty or wrong.", attempt("6070.5", "Station", ""))
             Assert.Contains("Time (from - to) is wrong.", attempt("6070.50", "Station", "12"))
+            Assert.Contains("Time (from - to) is wrong.", attempt("6070.50", "Station", "abcd"))
             Assert.Contains("The 'Station' Field is requesting input.", attempt("6070.50", " ", ""))
             Assert.Contains("There is a reserved Char "" < "" or "" > "" in the Fields.", attempt("6070.50", "Station <AM>", ""))
             Assert.True(main.TextBox5.Visible)

@@ -75,6 +75,19 @@ Public Class ScanTests
     End Sub
 
     <Fact>
+    Public Sub ClosingDuringAScanStopsItAndClosesAsAtAnyTime()
+        Dim main As Form1 = StartWithOmniRig()
+        Try
+            AddHandler main.TextBox51.TextChanged, Sub() If main.TextBox51.Text = Shows(7001)(0) Then main.BeginInvoke(Sub() main.Close())
+            Assert.Equal(Shows(7000, 7001), Scan(main, "7000", "7100"))
+            Assert.False(omnirigstatusOK)
+            Assert.True(File.Exists("LastLoc1.txt"))
+        Finally
+            If Not main.IsDisposed Then CloseProgram(main)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RepeatRunsThatManyPassesThenIsOff()
         Dim main As Form1 = StartWithOmniRig("   7100.00 Saved One", "  15400.00 Saved Two")
         Try
@@ -109,7 +122,8 @@ Public Class ScanTests
 
     <Fact>
     Public Sub ScanTheListTunesTheListTheListBoxNames()
-        Dim main As Form1 = StartWithOmniRig("   7100.00 Saved One  <AM>", "   7100.00 Saved Twin", "  15400.00 Saved Two  <USB>")
+        ' A whole number in the frequency field is kHz as well.
+        Dim main As Form1 = StartWithOmniRig("   7100.00 Saved One  <AM>", "   7100.00 Saved Twin", "  15400    Saved Two  <USB>")
         Try
             MouseUp(main.Button5, MouseButtons.Left)
             Assert.Equal("3", main.TextBox13.Text)

@@ -47,6 +47,13 @@ Public Class ServiceTests
             main.Button26.PerformClick()
             main.Button27.PerformClick()
             Assert.Equal({"http://www.hamqsl.com/solar.html", "https://www.eqsl.cc/QSLCard/Home4G.cfm", "https://www.qrzcq.com/"}, Started("browser", 3).OrderBy(Function(line) line))
+
+            ' A browser that cannot be started gets the hint.
+            Answer(Sub() MouseUp(main.Button10, MouseButtons.Right), DialogResult.Yes)
+            main.TextBox54.Text = "/no/such/browser"
+            main.Button24.PerformClick()
+            Answer(Sub() MouseUp(main.Button10, MouseButtons.Left))
+            Assert.Equal({"Confirm your Browser. R-Click on the [ Prop ]-Button and input your Browser > [confirm]."}, Shown)
         Finally
             CloseProgram(main)
         End Try

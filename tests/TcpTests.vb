@@ -117,6 +117,12 @@ Public Class TcpTests
             main.btnReceive.PerformClick()
             Assert.True(WaitFor(Function() main.txtMessage.Text.EndsWith("FS0100000002500;")))
 
+            main.eladfreqinput.Text = "7100.5"
+            main.btntcpSend.PerformClick()
+            Assert.True(WaitFor(Function() Got("CF0100007100500;")))
+            main.eladfreqinput.Text = "123456789"
+            main.btntcpSend.PerformClick()
+            Assert.Contains("The frequency is too high", main.txtMessage.Text)
             main.eladfreqinput.Text = "7100"
             main.btntcpSend.PerformClick()
             Assert.True(WaitFor(Function() Got("CF0100007100000;")))
@@ -133,6 +139,23 @@ Public Class TcpTests
             Handle(main, "Label148_Click", EventArgs.Empty)
             main.btntcpSend.PerformClick()
             Assert.True(WaitFor(Function() main.txtMessage.Text = "LF010; RX2 is Un-Locked"))
+
+            main.eladfreqinput.Text = "MD0113;"
+            main.btntcpSend.PerformClick()
+            Handle(main, "Label149_Click", EventArgs.Empty)
+            main.btntcpSend.PerformClick()
+            Assert.True(WaitFor(Function() main.txtMessage.Text = "MD0113; = CW NW"))
+
+            ' Two answers that come in before the form reads either each keep their own text.
+            Dim seen As New List(Of String)
+            AddHandler main.txtMessage.TextChanged, Sub() seen.Add(main.txtMessage.Text)
+            For Each request As String In {"CF01;", "LF01;"}
+                main.eladfreqinput.Text = request
+                main.btntcpSend.PerformClick()
+                Threading.Thread.Sleep(500)
+            Next
+            Assert.True(WaitFor(Function() seen.Contains("LF010; RX2 is Un-Locked")))
+            Assert.Contains("CF0100007100000;", seen)
 
             main.Button39.PerformClick()
             Assert.False(StopTcp)
@@ -174,6 +197,10 @@ Public Class TcpTests
             main.Button33.PerformClick()
             Assert.True(WaitFor(Function() main.TextBox51.Text = (10000.0).ToString("N2") And main.TextBox53.Text = "AM"))
             Assert.True(Got("LF011;"))
+            Using other As New TcpClient("127.0.0.1", port)
+                other.GetStream().Write(System.Text.Encoding.ASCII.GetBytes("MD0113;"), 0, 7)
+                Assert.True(WaitFor(Function() main.TextBox53.Text = "CW NW"))
+            End Using
         Finally
             Finish(main)
         End Try
@@ -218,6 +245,18 @@ Public Class TcpTests
             Answer(Sub() Handle(main, "ListBox1_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
             Assert.True(WaitFor(Function() Got("CF0100014230000;") And Got("MD013;")))
             Assert.True(WaitFor(Function() main.TextBox51.Text = (14230.0).ToString("N2") And main.TextBox53.Text = "USB"))
+            ' A whole number in the frequency field is kHz too, in List 1 and in List 3.
+            main.ListBox1.Items.Add("    14235  Whole Station           <USB>")
+            main.ListBox1.SelectedItem = "    14235  Whole Station           <USB>"
+            Answer(Sub() Handle(main, "ListBox1_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+            Assert.True(WaitFor(Function() Got("CF0100014235000;")))
+            main.ListBox4.Items.AddRange({"     9650  Saved Whole", "     9655  Saved Whole"})
+            main.ListBox4.SelectedItem = "     9650  Saved Whole"
+            Answer(Sub() Handle(main, "ListBox4_KeyUp", New KeyEventArgs(Keys.Enter)))
+            Assert.True(WaitFor(Function() Got("CF0100009650000;")))
+            main.ListBox4.SelectedItem = "     9655  Saved Whole"
+            Answer(Sub() Handle(main, "ListBox4_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+            Assert.True(WaitFor(Function() Got("CF0100009655000;")))
         Finally
             Finish(main)
         End Try

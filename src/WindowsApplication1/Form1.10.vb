@@ -79,6 +79,7 @@ Partial Public Class Form1
             stopscanning = False
             Button12.Tag = 0
             Button12.BackColor = Color.Brown
+            If repeatscan = True Then RepeatError = True
             repeatscan = False
             cbxscanelad.Checked = False
             Exit Sub
@@ -91,6 +92,7 @@ Partial Public Class Form1
             stopscanning = False
             Button12.Tag = 0
             Button12.BackColor = Color.Brown
+            If repeatscan = True Then RepeatError = True
             repeatscan = False
             cbxscanelad.Checked = False
             Exit Sub
@@ -103,6 +105,7 @@ Partial Public Class Form1
         ' Neither TCP forwarding option may be active while scanning.
         If SendSW2FreqToIcom = True Or sendfinetunedfreqtosw2 = True Then
             MsgBox("The TCP [ < Icom ] + [ > SW2 ] must be deselected/closed!")
+            If repeatscan = True Then RepeatError = True
             Exit Sub
         End If
         Timer5.Enabled = False 'disabling the M/D Timer..
@@ -118,10 +121,10 @@ Partial Public Class Form1
         Button9.Visible = True
         If scandb = False Then
             newfrequency = startfrequency
-            Dim countnewfreq As Double = Int(endfrequency) - Int(startfrequency)
-            ' The loop bound only caps the step count at 1000 per whole unit of the range. For
-            ' 7000 to 7010 that is 10001 passes. The usual exit is the test at the bottom of the
-            ' loop.
+            Dim countnewfreq As Double = Int(endfrequency) - Int(startfrequency) + 1
+            ' The loop bound only caps the step count at 1000 per whole unit the range touches, so
+            ' a range within one unit gets its steps too. For 7000 to 7010 that is 11001 passes.
+            ' The usual exit is the test at the bottom of the loop.
             For p As Integer = 0 To (countnewfreq * 1000)
                 If omnirigstatusOK = True And eladsd2 = False Then
                     ' The value sent is the entered value times 1000: 7050.5 is sent as 7050500,
@@ -222,11 +225,10 @@ Partial Public Class Form1
                                     End Try
                                 End If
                                 If omnirigstatusOK = True And eladsd2 = False Then
-                                    ' With a two-decimal entry, "7050.00" becomes "7050.000" and
-                                    ' then 7050000, which is the entry times 1000. The display
-                                    ' divides by 1000 again.
-                                    lastfreq = lastfreq + "0"
-                                    lastfreq = Replace(lastfreq, ".", "")
+                                    ' The entry times 1000: "7050.00", "7050.5" and a whole
+                                    ' "7050" become 7050000 and 7050500. The display divides by
+                                    ' 1000 again.
+                                    lastfreq = (singlefreq * 1000).ToString
                                     valnewfreq = Val(lastfreq)
                                     F9.SetFreq(valnewfreq)
                                     TextBox51.Text = (valnewfreq / 1000).ToString("N2")
@@ -235,10 +237,9 @@ Partial Public Class Form1
                                     SendHexStr(lastfreq)
                                 End If
                                 If eladscanning = True And tcprunning = True Then
-                                    ' Same padding as the range scan: "7050.00" becomes "705000",
-                                    ' then "7050000", then "00007050000".
-                                    tempd = tempd + "0"
-                                    valnewfreq = Val(tempd)
+                                    ' The entry in Hz, padded as in the range scan: "7050.00" and
+                                    ' "7050" become "7050000", then "00007050000".
+                                    valnewfreq = singlefreq * 1000
                                     tempeladd = valnewfreq.ToString
                                     lastfreqeladd = ""
                                     listfreq = "00000000000"
@@ -293,8 +294,7 @@ Partial Public Class Form1
                                     End Try
                                 End If
                                 If omnirigstatusOK = True And eladsd2 = False Then
-                                    lastfreq = lastfreq + "0"
-                                    lastfreq = Replace(lastfreq, ".", "")
+                                    lastfreq = (singlefreq * 1000).ToString
                                     valnewfreq = Val(lastfreq)
                                     F9.SetFreq(valnewfreq)
                                     TextBox51.Text = (valnewfreq / 1000).ToString("N2")
@@ -303,8 +303,7 @@ Partial Public Class Form1
                                     SendHexStr(lastfreq)
                                 End If
                                 If eladscanning = True And tcprunning = True Then
-                                    tempd = tempd + "0"
-                                    valnewfreq = Val(tempd)
+                                    valnewfreq = singlefreq * 1000
                                     tempeladd = valnewfreq.ToString
                                     lastfreqeladd = ""
                                     listfreq = "00000000000"
@@ -339,7 +338,7 @@ Partial Public Class Form1
                         stopscanning = False
                         scanrunning = False
                     Else
-                        ListBox3.BeginUpdate()
+                        ListBox4.BeginUpdate()
                         For n = 0 To ListBox4.Items.Count - 1
                             listfreq = CType(ListBox4.Items.Item(n), String)
                             lastfreq = Trim(Mid(listfreq, 1, 10))
@@ -359,8 +358,7 @@ Partial Public Class Form1
                                     End Try
                                 End If
                                 If omnirigstatusOK = True And eladsd2 = False Then
-                                    lastfreq = lastfreq + "0"
-                                    lastfreq = Replace(lastfreq, ".", "")
+                                    lastfreq = (singlefreq * 1000).ToString
                                     valnewfreq = Val(lastfreq)
                                     F9.SetFreq(valnewfreq)
                                     TextBox51.Text = (valnewfreq / 1000).ToString("N2")
@@ -369,8 +367,7 @@ Partial Public Class Form1
                                     SendHexStr(lastfreq)
                                 End If
                                 If eladscanning = True And tcprunning = True Then
-                                    tempd = tempd + "0"
-                                    valnewfreq = Val(tempd)
+                                    valnewfreq = singlefreq * 1000
                                     tempeladd = valnewfreq.ToString
                                     lastfreqeladd = ""
                                     listfreq = "00000000000"
@@ -397,7 +394,7 @@ Partial Public Class Form1
                             End If
                             lastfrequency = lastfreq
                         Next
-                        ListBox3.EndUpdate()
+                        ListBox4.EndUpdate()
                     End If
             End Select
             Button9.Visible = False

@@ -283,10 +283,12 @@ Partial Public Class Form1
             Case Else
         End Select
 
-        If tcprunning = True Then
+        ' The mode read goes on to the rig (Timer5) by the names SetOmniRigMode takes.
+        If omnirigstatusOK = True Then
             m = TextBox53.Text
             If m.Contains("AM") Then m = "AM"
             If m.Contains("FM") Then m = "FM"
+            sendeladmode = m
         End If
 
     End Sub
@@ -343,7 +345,10 @@ Partial Public Class Form1
             If Len(rtbDisplay.Text) > 2 Then
                 Try
                     st = Mid(rtbDisplay.Text, 1, 2)
-                    If st <> "E7" And st <> "FF" And comstrsmeter <> st Then ' Make Sure that the Data-Head is correct.
+                    ' The answer is the level, then E7, and a level read twice in a row counts as
+                    ' well; an older answer still shown is not taken and E7 is asked again on the
+                    ' next tick.
+                    If st <> "E7" And st <> "FF" And Mid(rtbDisplay.Text, 4, 2) = "E7" Then ' Make Sure that the Data-Head is correct.
 
                         smetervalue = Val("&H" & st)
                         smetervalue = smetervalue * 17
@@ -479,13 +484,15 @@ Partial Public Class Form1
                     TextBox51.Text = frq.ToString("N2")
 
                     ' ******  HERE Setting Frequency Received from the ELAD SWQ/DUO RX
+                    ' The reply comes again at each poll; the radio gets a frequency that changed.
+                    Dim changed As Boolean = hldtcpfreq <> freqstr
                     hldtcpfreq = freqstr
 
                     Dim frqdbl As Double
                     frqdbl = Val(freqstr) * 1000
                     ' With [ > SW2 ] on the radio leads, and [ < Icom ] sends the frequency on to the Icom.
-                    If sendfinetunedfreqtosw2 = False Then F9.SetFreq(frqdbl)
-                    If SendSW2FreqToIcom = True Then SendHexStr(freqstr)
+                    If sendfinetunedfreqtosw2 = False And changed Then F9.SetFreq(frqdbl)
+                    If SendSW2FreqToIcom = True And changed Then SendHexStr(freqstr)
                     TextBox51.Text = ((frqdbl) / 1000).ToString("N2")
                 End If
             Else ' ####### SEND Frequency request to the ElADSW2/DUO ########

@@ -381,11 +381,10 @@ Partial Public Class Form1
                                     If pos > 0 Then
                                         decimals = freq.Substring(pos, Len(freq) - pos)
                                         If Len(decimals) > 2 Then
-                                            ' More than two decimals loses only the last
-                                            ' character: 28000.125 becomes 28000.12, but
-                                            ' 28000.1234 becomes 28000.123. Mid up to pos keeps
-                                            ' the dot itself.
-                                            decimals = freq.Substring(pos, Len(freq) - 1 - pos)
+                                            ' More than two decimals keeps the first two:
+                                            ' 28000.125 and 28000.1234 both become 28000.12.
+                                            ' Mid up to pos keeps the dot itself.
+                                            decimals = freq.Substring(pos, 2)
                                             freq = Mid(freq, 1, pos)
                                             freq &= decimals
                                         ElseIf Len(decimals) = 1 Then
@@ -406,10 +405,9 @@ Partial Public Class Form1
                                     ok = Trim(freq) > ""
                                 End If
                                 ' Answering No leaves translateerror True and leaves this For Each
-                                ' before the padding below, so local field 1 keeps its old text.
-                                ' Yes clears the flag and writes the padded value. Either way ok
-                                ' is still False, so the check after the Select ends the field
-                                ' loop and fields 2 to 8 are not translated.
+                                ' before the padding below, so local field 1 keeps its old text,
+                                ' and the check after the Select ends the field loop. Yes clears
+                                ' the flag, writes the padded value and translates fields 2 to 8.
                                 If Not ok Then
                                     MessageBox.Show("Your Frequency is the wrong type. Should read like:" & vbCrLf & vbCrLf &
                                                     "28000  or  28000,0  or  28000.0  or  28000.00" & vbCrLf & vbCrLf &
@@ -423,6 +421,7 @@ Partial Public Class Form1
                                         Exit For
                                     End If
                                     translateerror = False
+                                    ok = True
                                 End If
                                 ' The frequency column is 11 characters wide. Up to 9 characters
                                 ' are right-aligned to 9 plus two spaces, so "7050.00" gives "
@@ -618,7 +617,7 @@ Partial Public Class Form1
                             If pos > 0 Then
                                 decimals = freq.Substring(pos, Len(freq) - pos)
                                 If Len(decimals) > 2 Then
-                                    decimals = freq.Substring(pos, Len(freq) - 1 - pos)
+                                    decimals = freq.Substring(pos, 2)
                                     freq = Mid(freq, 1, pos)
                                     freq &= decimals
                                 ElseIf Len(decimals) = 1 Then
@@ -638,9 +637,8 @@ Partial Public Class Form1
                         If ok Then
                             ok = Trim(freq) > ""
                         End If
-                        ' Here Exit For leaves the fld2 loop at once. Yes writes the padded value,
-                        ' but the check after it sets translateerror True again. With either
-                        ' answer the flag ends True and the loop stops after field 1.
+                        ' Here No leaves the fld2 loop at once with translateerror True. Yes
+                        ' clears it, writes the padded value and goes on with fields 2 to 8.
                         If Not ok Then
                             MessageBox.Show("Your Frequency is the wrong type. Should read like:" & vbCrLf & vbCrLf &
                                             "28000  or  28000,0  or  28000.0  or  28000.00" & vbCrLf & vbCrLf &
@@ -654,6 +652,7 @@ Partial Public Class Form1
                                 Exit For
                             End If
                             translateerror = False
+                            ok = True
                         End If
                         If Len(freq) < 10 Then
                             result = RSet(freq, 9)

@@ -110,13 +110,18 @@ Partial Public Class Form1
                 Do While Not EOF(1) = True
                     If translateerror Then Exit Do
                     inpline = LineInput(1)
+                    ' A record that is excluded, or that stops the translation, leaves the fields
+                    ' empty and adds nothing to List 1.
+                    For i As Integer = 1 To 8
+                        localrecfields(i).Text = ""
+                    Next
 
                     If RadioButton1.Checked Then
                         Translatedb(inpline)
                         For i As Integer = 1 To 8
                             newline = newline & localrecfields(i).Text
                         Next
-                        ListBox1.Items.Add(newline)
+                        If newline > "" Then ListBox1.Items.Add(newline)
                         ' newline accumulates across the For loop and must be reset for each
                         ' record.
                         newline = ""
@@ -126,7 +131,7 @@ Partial Public Class Form1
                         For i As Integer = 1 To 8
                             newline = newline & localrecfields(i).Text
                         Next
-                        ListBox1.Items.Add(newline)
+                        If newline > "" Then ListBox1.Items.Add(newline)
                         newline = ""
                     End If
 
@@ -149,6 +154,8 @@ Partial Public Class Form1
                 rtxtwait.SendToBack()
             End If
         Catch ex As Exception
+            ' The database file is closed, so the next translate can open it again.
+            FileClose(1)
             MsgBox("Translation Error. Did you Click the [ OPEN ] Button ?")
             rtxtwait.Visible = False
             rtxtwait.SendToBack()
@@ -225,7 +232,8 @@ Partial Public Class Form1
         If Trim(TextBox48.Text) = "" Then
             TextBox48.Text = chres & ","
         Else
-            TextBox48.Text = Trim(TextBox48.Text)
+            ' A comma left by the last pick is not doubled.
+            TextBox48.Text = Trim(TextBox48.Text).TrimEnd(","c)
             TextBox48.Text = TextBox48.Text & "," & chres
             newline = TextBox48.Text
             localrecfields(8).Text = newline
@@ -290,7 +298,7 @@ Partial Public Class Form1
     ''' byposfields. Positions count from 1 and the end position is not included. Afterwards
     ''' Translatedb runs on the same raw record, and callers read their output from localrecfields.
     ''' On a bad setting it sets translateerror and returns early, so the Translatedb call is
-    ''' skipped.
+    ''' skipped and the fields stay as the caller left them.
     ''' </summary>
     Private Sub Translatebypos(ByVal record As Object)
         Dim reccc As Integer = 0
@@ -379,7 +387,8 @@ Partial Public Class Form1
                            "Check your Read-Selection > By Delimiter or By Position.")
                     Dim ress As DialogResult = MessageBox.Show("Proceed (yes) or Stop (no) the whole Translation ?", "Error is excluding this Record.", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                     ' Yes returns without setting translateerror, so the calling loop carries on
-                    ' with the next line. No sets it and the loop stops.
+                    ' with the next line and this record is left out. No sets it and the loop
+                    ' stops.
                     If ress = DialogResult.Yes Then
                         Exit Sub
                     End If
@@ -553,13 +562,18 @@ Partial Public Class Form1
             ' The check runs in upper case, so any spelling of "explorer", or an empty setting,
             ' opens the page with the system default handler. "firefox" starts Firefox by name,
             ' and any other text is run as the browser program.
-            If webbrowserup.Contains("EXPLORER") Or webbrowser = "" Then
-                Process.Start(show)
-            ElseIf webbrowserup.Contains("FIREFOX") Then
-                Process.Start("Firefox", show)
-            ElseIf webbrowser <> "" Then
-                Process.Start(webbrowser, show)
-            End If
+            ' A browser that cannot be started gets the same hint as [ QRZ ].
+            Try
+                If webbrowserup.Contains("EXPLORER") Or webbrowser = "" Then
+                    Process.Start(show)
+                ElseIf webbrowserup.Contains("FIREFOX") Then
+                    Process.Start("Firefox", show)
+                ElseIf webbrowser <> "" Then
+                    Process.Start(webbrowser, show)
+                End If
+            Catch ex As Exception
+                MessageBox.Show("Confirm your Browser. R-Click on the [ Prop ]-Button and input your Browser > [confirm].")
+            End Try
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             ' Right click prefills TextBox54 with the current setting and shows Panel5; Button24
             ' stores the edit.

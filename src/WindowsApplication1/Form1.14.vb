@@ -371,11 +371,12 @@ Partial Public Class Form1
                 'Detect if Elad SW2/DUO is connected.
                 If eladsd2 Then
                     FlexibleMessageBox.Show("The [ELAD SW2 / DUO] connection must be closed before disconnecting Omni-Rig.")
-                    ' The status labels are refreshed here because Exit Sub skips the refresh at
-                    ' the end.
+                    ' The status labels are refreshed and Timer4 is started again here because
+                    ' Exit Sub skips the end.
                     connectionstatus = getConnectionStatus()
                     Label151.Text = connectionstatus.ToString
                     Label209.Text = connectionstatus.ToString
+                    Timer4.Enabled = True
                     Exit Sub
                 End If
                 Dim result As DialogResult
@@ -684,21 +685,23 @@ Partial Public Class Form1
 
         If newfreq <> "" And Len(newfreq) > 2 And StopTcp And pass Then
             pos = InStr(1, newfreq, ".", CompareMethod.Text)
-            ' Input is read as kHz with two decimals. "7100" becomes "7100.00", then "710000",
-            ' then "7100000" Hz after the appended zero. A single decimal is not padded, so
-            ' "7100.5" becomes "710050".
+            ' Input is read as kHz, its decimals padded or cut to three, which are Hz. "7100"
+            ' becomes "7100.00", then "7100.000" and "7100000" Hz; "7100.5" gives "7100500".
             If pos = 0 Then
                 newfreq = newfreq + ".00"
             End If
+            newfreq = Mid(newfreq + "000", 1, InStr(newfreq, ".") + 3)
             newfreq = Replace(newfreq, ".", "")
-            newfreq = newfreq + "0"
 
             Dim Hz As String = newfreq
             Dim txtFreq As String = ""
             Dim eventControl As String = "00000000000"
             ' Left-pads Hz with zeros to 11 digits, so "7100000" takes 4 zeros and gives
-            ' "00007100000". More than 11 digits makes the Mid length negative, and Mid then
-            ' throws ArgumentException, which nothing here catches.
+            ' "00007100000". More than 11 digits is more than the command holds.
+            If Len(Hz) > 11 Then
+                txtMessage.Text = vbNewLine + "The frequency is too high: the command holds 11 digits of Hz."
+                Exit Sub
+            End If
             eventControl = Mid(eventControl, 1, 11 - Len(Hz))
             ' The command is RXFreqSet, then the 11 digits, then a ";" terminator.
             txtFreq = RXFreqSet + eventControl + Hz + ";"

@@ -30,6 +30,8 @@ Partial Public Class Form1
         Dim intPort0 As Integer
         intPort0 = Int32.Parse(txtPort.Text)
         ipendpoint0 = New IPEndPoint(IPAddress.Parse(txtAddress.Text), intPort0)
+        ' A connect again replaces the socket of the last one, which is closed first.
+        If myConnect IsNot Nothing Then myConnect.Close()
         myConnect = New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
 
         Try
@@ -82,6 +84,7 @@ Partial Public Class Form1
             Label209.Text = connectionstatus.ToString
 
         Catch ex As Exception
+            myConnect.Close()
             txtMessage.Text += vbCrLf + "Connection Failed. Server must be opened first. Check IP Address and Port-Number."
             Label131.Text = "TCP Connection > " + Label207.Text + " is not active."
             Label131.Visible = False
@@ -99,15 +102,26 @@ Partial Public Class Form1
 
     Private Sub ReceiveStart()
         Dim callback As New AsyncCallback(Sub(result) BeginInvoke(New AsyncCallback(AddressOf ReceiveData), result))
-        ' Arms one read of up to 65536 bytes from offset 0, so so2.buffer must be at least that
-        ' long. Another read is armed only after the next send completes.
-        myConnect.BeginReceive(so2.buffer, 0, 65536, SocketFlags.None, callback, myConnect)
+        ' Arms one read of up to 65536 bytes into a buffer of its own, so reads armed by sends in
+        ' quick succession do not overwrite each other's reply. Another read is armed only after
+        ' the next send completes.
+        Dim state As New StateObject
+        myConnect.BeginReceive(state.buffer, 0, 65536, SocketFlags.None, callback, state)
     End Sub
 
     Private Sub ReceiveData(ByVal pIAsyncResult As IAsyncResult)
         ' A zero count means the peer closed the stream; only the flags at the end are then
         ' cleared.
-        Dim bytesRead As Integer = myConnect.EndReceive(pIAsyncResult)
+        Dim bytesRead As Integer
+        Try
+            bytesRead = myConnect.EndReceive(pIAsyncResult)
+        Catch ex As Exception
+            ' The link was reset, or closed by [ Disconnect ], while the read waited; the next
+            ' send reports a broken link.
+            geteladmode = False
+            GetStepValueRX2 = False
+            Exit Sub
+        End Try
         Label138.Text = bytesRead.ToString
         ' Cleared on every completion, so a zero-byte read leaves the field empty.
         txtMessage.Text = ""
@@ -116,7 +130,7 @@ Partial Public Class Form1
             byteread = byteread + bytesRead
             Label138.Text = bytesRead.ToString + " (" & byteread & ")"
             ' Only the bytes of this read are decoded. ASCII turns bytes above 127 into "?".
-            strMessage = Encoding.ASCII.GetString(so2.buffer, 0, bytesRead)
+            strMessage = Encoding.ASCII.GetString(CType(pIAsyncResult.AsyncState, StateObject).buffer, 0, bytesRead)
 
             ' Set by Label149_Click, so the next reply is read as a mode reply before the lock
             ' checks.
@@ -148,8 +162,8 @@ Partial Public Class Form1
 
             End If
 
-            ' Past 4096 bytes in total a fresh StateObject replaces the buffer and the count
-            ' restarts. With a total of 4090, a further 10 bytes makes 4100 and resets it.
+            ' Past 4096 bytes in total the count restarts. With a total of 4090, a further 10
+            ' bytes makes 4100 and resets it.
             If byteread > 4096 Then
                 so2 = New StateObject
                 byteread = 0
@@ -193,6 +207,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub SendData(ByVal pIAsyncResult As IAsyncResult)
+        ' A send that failed arms no read; the next send finds the link down and says so.
+        Try
+            myConnect.EndSend(pIAsyncResult)
+        Catch ex As Exception
+            Exit Sub
+        End Try
         ' Every completed send arms exactly one receive on a new thread, so replies are read only
         ' after something is sent.
         Dim threadtcp As Thread = New Thread(New ThreadStart(AddressOf ReceiveStart))
@@ -207,20 +227,22 @@ Partial Public Class Form1
             If iAns = DialogResult.Yes Then
                 Try
                     ' The flags and labels change before Shutdown, so they show disconnected even
-                    ' if Shutdown or Close throws into the empty Catch.
+                    ' if Shutdown throws into the empty Catch, as it does when the peer has
+                    ' already dropped the link. The socket is closed either way.
                     Button33.BackColor = Color.MidnightBlue
                     tcprunning = False
                     Label131.Text = "TCP Connection > " + Label207.Text + " is not active."
                     txtMessage.Text = vbCrLf + "Disconnected !"
 
                     myConnect.Shutdown(SocketShutdown.Both)
+
+                Catch ex As Exception
+                Finally
                     myConnect.Close()
 
                     connectionstatus = Me.getConnectionStatus
                     Label151.Text = connectionstatus.ToString
                     Label209.Text = connectionstatus.ToString
-
-                Catch ex As Exception
                 End Try
             End If
         End If
@@ -326,7 +348,8 @@ Partial Public Class Form1
         Try
             Thread.Sleep(10)
             Me.Select()
-            SendKeys.Send("{ENTER}")
+            ' SendWait needs no message loop on this thread.
+            SendKeys.SendWait("{ENTER}")
             Me.Select()
         Catch ex As Exception
         End Try
@@ -381,12 +404,15 @@ Partial Public Class Form1
     ' Show the Elad-Mode as Text
     Private Sub ReturnEladMode(ByVal modestr)
 
-        ' Substring tests in order, first match wins. "11;" comes before "1;" so RTTY is not read
-        ' as CW SH+. No match leaves txtMessage as ReceiveData cleared it.
+        ' Substring tests in order, first match wins. RTTY and CW NW are looked for with the RX's
+        ' prefix and before "3;" and "1;", so "MD0111;" is RTTY but "MD011;" CW SH+, and
+        ' "MD0113;" CW NW but "MD013;" USB. No match leaves txtMessage as ReceiveData cleared it.
         If modestr.Contains("14;") And Len(modestr) = 7 Then ' ECSS
             txtMessage.Text = modestr & " = ECSS"
-        ElseIf modestr.Contains("11;") Then ' RTTY
+        ElseIf modestr.Contains(RXModeSet & "11;") Then ' RTTY
             txtMessage.Text = modestr & " = RTTY"
+        ElseIf modestr.Contains(RXModeSet & "13;") Then ' CW NW
+            txtMessage.Text = modestr & " = CW NW"
         ElseIf modestr.Contains("9;") Then ' SYNC/AM
             txtMessage.Text = modestr & " = SYNC/AM"
         ElseIf modestr.Contains("8;") Then ' WB/FM
@@ -401,8 +427,6 @@ Partial Public Class Form1
             txtMessage.Text = modestr & " = LSB"
         ElseIf modestr.Contains("3;") Then ' USB
             txtMessage.Text = modestr & " = USB"
-        ElseIf modestr.Contains("13;") Then ' CW NW
-            txtMessage.Text = modestr & " = CW NW"
         ElseIf modestr.Contains("2;") Then ' CW SH-
             txtMessage.Text = modestr & " = CW SH-"
         ElseIf modestr.Contains("1;") Then ' CW SH+
@@ -414,12 +438,14 @@ Partial Public Class Form1
 
     Private Sub ReturnOnlyTCPEladMode(ByVal modestr)
 
-        ' Same ordered matching, but ECSS here needs "114;" in a 7-character reply; no match
+        ' Same ordered matching, ECSS too with the RX's prefix in a 7-character reply; no match
         ' leaves TextBox53 unchanged.
-        If modestr.Contains("114;") And Len(modestr) = 7 Then ' ECSS
+        If modestr.Contains(RXModeSet & "14;") And Len(modestr) = 7 Then ' ECSS
             Me.TextBox53.Text = "ECSS"
-        ElseIf modestr.Contains("11;") Then ' RTTY
+        ElseIf modestr.Contains(RXModeSet & "11;") Then ' RTTY
             Me.TextBox53.Text = "RTTY"
+        ElseIf modestr.Contains(RXModeSet & "13;") Then ' CW NW
+            Me.TextBox53.Text = "CW NW"
         ElseIf modestr.Contains("9;") Then ' SYNC/AM
             Me.TextBox53.Text = "SYNC/AM"
         ElseIf modestr.Contains("8;") Then ' WB/FM
@@ -434,8 +460,6 @@ Partial Public Class Form1
             Me.TextBox53.Text = "LSB"
         ElseIf modestr.Contains("3;") Then ' USB
             Me.TextBox53.Text = "USB"
-        ElseIf modestr.Contains("13;") Then ' CW NW
-            Me.TextBox53.Text = "CW NW"
         ElseIf modestr.Contains("2;") Then ' CW SH-
             Me.TextBox53.Text = "CW SH-"
         ElseIf modestr.Contains("1;") Then ' CW SH+

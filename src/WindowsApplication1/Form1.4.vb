@@ -326,7 +326,7 @@ Partial Public Class Form1
                 Case "USB"
                     comst = "FE FE " & IcomHexID & " E0 06 01 01 FD"
                 Case "LSB"
-                    comst = "FE FE " & IcomHexID & " E0 01 00 00 FD"
+                    comst = "FE FE " & IcomHexID & " E0 06 00 01 FD"
 
                 Case "APF on"
                     comst = "FE FE " & IcomHexID & " E0 16 31 FD"
@@ -455,7 +455,7 @@ Partial Public Class Form1
 
             ' A second digit of zero means only the first digit counts. Example: "50" gives df =
             ' 5, and with shex5(1) = "30" the pair becomes "35".
-            If xf Mod 10 = 0 Then
+            If df Mod 10 = 0 Then
                 df = df / 10
                 f1 = f1 + df
                 ' Pads to two characters, since every entry is sent as one two-digit pair.

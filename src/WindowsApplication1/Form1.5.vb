@@ -5,10 +5,10 @@ Partial Public Class Form1
     Dim s2() As String
 
     Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
-        ' While a scan runs, closing returns at once. Timers keep their state, the port stays open
-        ' and no file is written.
+        ' A running scan is stopped as [ Stop ] stops it; the port and the rig are then closed and
+        ' the files written as at any close.
         If scanrunning Then
-            Exit Sub
+            Button9_Click(Button9, EventArgs.Empty)
         End If
         Dim ii As Integer
         Dim recordstr As String
@@ -494,8 +494,8 @@ Partial Public Class Form1
 
             searchstr3 = searchstr1.Substring(pos1, Len(searchstr1) - pos1)
             searchstr3 = Trim(searchstr3)
-            searchstr3 = Replace(searchstr3, ",", ".")
             pos1 = InStr(searchstr3, ",", CompareMethod.Text)
+            searchstr3 = Replace(searchstr3, ",", ".")
             If pos1 > 0 Then
                 Dim result As DialogResult
                 result = FlexibleMessageBox.Show("Only 2 search data allowed. (Italy,1500) search for 'Italy' + 'Time'." & vbCrLf & vbCrLf & "Read: Click on "" H ""-elp.")

@@ -401,10 +401,9 @@ Partial Public Class Form1
 
                     tmpfrq = frqtoelad
 
-                    ' The added 0 keeps the value only when the field has a decimal point.
-                    ' "5000.50" reads as 5000.5 and becomes 5000500 Hz below, but "5000" would
-                    ' read as 50000.
-                    frqtoelad = Trim(frqtoelad) & "0"
+                    ' "5000.50" reads as 5000.5 and becomes 5000500 Hz below, a whole "5000"
+                    ' 5000000 Hz.
+                    frqtoelad = Trim(frqtoelad)
 
                     ' kHz to Hz for Omni-Rig and TCP. TextBox51 shows the value back in kHz with
                     ' two decimals.
@@ -459,8 +458,10 @@ Partial Public Class Form1
 
                     End If
 
-                Catch ex As Exception
+                Catch ex As ArgumentException
                     MsgBox("Mode data like <CW Narrow> not correct in List 1 dBase. Open [Input] L-click on ITEM and correct.")
+                Catch ex As Exception
+                    MsgBox(ex.Message)
 
                 End Try
 
@@ -565,9 +566,8 @@ Partial Public Class Form1
 
                     tmpfrq = frqtoelad
 
-                    ' The added 0 keeps the value only with a decimal point: "5000.50" gives
-                    ' 5000500 Hz, while "5000" would read as 50000.
-                    frqtoelad = Trim(frqtoelad) & "0"
+                    ' "5000.50" gives 5000500 Hz, a whole "5000" 5000000 Hz.
+                    frqtoelad = Trim(frqtoelad)
 
                     Dim frqtoicom As Double = Val(frqtoelad) * 1000
 
@@ -612,8 +612,10 @@ Partial Public Class Form1
 
                     End If
 
-                Catch ex As Exception
+                Catch ex As ArgumentException
                     MsgBox("Mode data like <CW Narrow> not correct in List 1 dBase. Open [Input] L-click on ITEM and correct.")
+                Catch ex As Exception
+                    MsgBox(ex.Message)
 
                 End Try
 
@@ -698,8 +700,8 @@ Partial Public Class Form1
                         icommode = ("FE FE " & IcomHexID & " E0 06 01 01 FD")
 
                     Case "LSB"
-                        '   FE FE 58 E0 01 00 00 FD
-                        icommode = ("FE FE " & IcomHexID & " E0 01 00 00 FD")
+                        '   FE FE 58 E0 06 00 01 FD
+                        icommode = ("FE FE " & IcomHexID & " E0 06 00 01 FD")
 
                 End Select
 

@@ -106,12 +106,10 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
                     ' f1 keeps the untrimmed 10-character field, padding included; this is what
                     ' the serial path sends.
                     f1 = f2sql
-                    ' Appending "0" leaves a value that has a decimal point unchanged, but
-                    ' multiplies a whole number by ten. "6070.00" becomes 6070.000 and then
-                    ' 6070000, while "6070" becomes 60700 and then 60700000. Val always reads '.'
-                    ' as the decimal point, stops at the first non-numeric character, and gives 0
-                    ' for a blank field.
-                    f2sql = Trim(f2sql) & "0"
+                    ' The field in kHz, times 1000 below: "6070.00" and a whole "6070" both give
+                    ' 6070000. Val always reads '.' as the decimal point, stops at the first
+                    ' non-numeric character, and gives 0 for a blank field.
+                    f2sql = Trim(f2sql)
                     Dim radiofreqmultiplied As Double = Val(f2sql) * 1000
                     If omnirigstatusOK Then
                         Call F9.SetFreq(radiofreqmultiplied)
@@ -150,8 +148,10 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
                         ' Timer5 is started only while StopTcp is False.
                         If StopTcp = False Then Timer5.Enabled = True
                     End If
-                Catch ex As Exception
+                Catch ex As ArgumentException
                     MsgBox("Mode data like <CW Narrow> not correct in List 1 dBase. Open [Input] then L-click on ITEM and correct.")
+                Catch ex As Exception
+                    MsgBox(ex.Message)
                 End Try
             Else
                 Dim di As DialogResult = FlexibleMessageBox.Show("Save Radio Station ?", "Save Radio Station ?.", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
@@ -261,9 +261,9 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
                     Dim modeelad As String = translateicommodetoelad(elmode)
 
                     f1 = f2sql
-                    ' Same conversion as in ListBox1_MouseUp: "6070.00" gives 6070000, a whole
-                    ' "6070" gives 60700000.
-                    f2sql = Trim(f2sql) & "0"
+                    ' Same conversion as in ListBox1_MouseUp: "6070.00" and a whole "6070" give
+                    ' 6070000.
+                    f2sql = Trim(f2sql)
                     Dim radiofreqmultiplied As Double = Val(f2sql) * 1000
 
 
@@ -295,8 +295,10 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
                         If StopTcp = False Then Timer5.Enabled = True
                     End If
 
-                Catch ex As Exception
+                Catch ex As ArgumentException
                     MsgBox("Mode data like <CW Narrow> not correct in List 1 dBase. Open [Input] L-click on ITEM and correct.")
+                Catch ex As Exception
+                    MsgBox(ex.Message)
                 End Try
             End If
         End If
@@ -376,7 +378,7 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
                     TextBox1.Text = Trim(strstart)
                     Dim modeelad As String = translateicommodetoelad(elmode)
                     f1 = f2sql
-                    f2sql = Trim(f2sql) & "0"
+                    f2sql = Trim(f2sql)
                     Dim radiofreqmultiplied As Double = Val(f2sql) * 1000
                     If omnirigstatusOK Then
                         Call F9.SetFreq(radiofreqmultiplied)
@@ -406,8 +408,10 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
                         If StopTcp = False Then Timer5.Enabled = True
                     End If
 
-                Catch ex As Exception
+                Catch ex As ArgumentException
                     MsgBox("Mode data like <CW Narrow> not correct in List 1 dBase. Open [Input] L-click on ITEM and correct.")
+                Catch ex As Exception
+                    MsgBox(ex.Message)
                 End Try
             Else
                 Dim di As DialogResult = FlexibleMessageBox.Show("Save Radio Station ?", "Save Radio Station + Select x Search ?.", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
@@ -498,7 +502,7 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
 
 
                     f1 = f2sql
-                    f2sql = Trim(f2sql) & "0"
+                    f2sql = Trim(f2sql)
                     Dim radiofreqmultiplied As Double = Val(f2sql) * 1000
                     If omnirigstatusOK Then
                         Call F9.SetFreq(radiofreqmultiplied)
@@ -526,8 +530,10 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
                         tcpThread.Start()
                         If StopTcp = False Then Timer5.Enabled = True
                     End If
-                Catch ex As Exception
+                Catch ex As ArgumentException
                     MsgBox("Mode data like <CW Narrow> not correct in List 1 dBase. Open [Input] L-click on ITEM and correct.")
+                Catch ex As Exception
+                    MsgBox(ex.Message)
                 End Try
             End If
         End If
@@ -605,7 +611,8 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
 
     ''' <summary>
     ''' Wraps the picked mode in angle brackets, the form the list handlers parse. An empty
-    ''' TextBox11 with USB picked becomes "&lt;USB&gt;,". Later picks are appended after a comma.
+    ''' TextBox11 with USB picked becomes "&lt;USB&gt;,". Later picks are appended after a comma,
+    ''' one comma only when the text already ends with one.
     ''' </summary>
     Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles ComboBox3.SelectedIndexChanged
         Dim CB1insert As String
@@ -614,7 +621,7 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
         If Trim(Me.TextBox11.Text) = "" Then
             Me.TextBox11.Text = CB1insert & ","
         Else
-            Me.TextBox11.Text = Me.TextBox11.Text & "," & CB1insert
+            Me.TextBox11.Text = Me.TextBox11.Text.TrimEnd(","c) & "," & CB1insert
         End If
     End Sub
 

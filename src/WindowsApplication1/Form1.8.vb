@@ -524,11 +524,15 @@ Partial Public Class Form1
                                     numerictimefrom = IsNumeric(Trim(TextBox7.Text))  ' time from
                                     If numerictimefrom = True Then
                                         numerictimefrom = False
+                                    Else
+                                        numerictimefrom = True
                                     End If
                                     If numerictimefrom = False Then
                                         numerictimefrom = IsNumeric(Trim(TextBox12.Text)) ' time to
                                         If numerictimefrom = True Then
                                             numerictimefrom = False
+                                        Else
+                                            numerictimefrom = True
                                         End If
                                     End If
                                 End If
@@ -576,7 +580,8 @@ Partial Public Class Form1
                 ' equal item, and SaveDataFile rewrites the file from the list before the new
                 ' record is appended, so the edited record moves to the end of the file. If the
                 ' list is then empty, SaveDataFile writes nothing and the old record stays in the
-                ' file.
+                ' file. Each saved record also joins the list as OPEN shows it, so a later
+                ' rewrite keeps it.
                 If modifyinput Then
                     ListBox1.Items.Remove(modifyindex)
                     SaveDataFile()
@@ -586,6 +591,7 @@ Partial Public Class Form1
                 FileOpen(1, fincsv, OpenMode.Append, OpenAccess.Default, OpenShare.Default, -1)
                 PrintLine(1, info)
                 FileClose(1)
+                ListBox1.Items.Add(Replace(info, "_", ""))
                 Dim buttons5 As MessageBoxButtons = MessageBoxButtons.OK
                 Dim icon5 As MessageBoxIcon = MessageBoxIcon.Asterisk
                 Dim result5 As DialogResult
@@ -595,8 +601,7 @@ Partial Public Class Form1
             Button7.Tag = 0 : Button8.Visible() = False : ProgressBar1.Visible() = False : TextBox50.Visible() = False
             Label120.Visible() = False   ' Callsign Input
 
-            ' The new record is only in the file and not in ListBox1, so the list must be reloaded
-            ' to show it.
+            ' ListBox1 holds the edited record at its end, as the file does.
             If modifyinput Then
                 MsgBox("Reload dBase. Click on [ OPEN ].")
             End If

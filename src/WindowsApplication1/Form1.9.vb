@@ -70,49 +70,54 @@ Partial Public Class Form1
         ' Handles 1 and 2 are VB file numbers. They must not be open elsewhere while this runs.
         ' Both files live in the current directory, so the export depends on where the program was
         ' started.
-        FileOpen(1, sfile, OpenMode.Input)
-        sfile = CurDir() & "\" & ExcelXMLfile2
-        FileOpen(2, sfile, OpenMode.Output)
+        ' Both are closed in Finally, so an error leaves neither file number in use.
+        Try
+            FileOpen(1, sfile, OpenMode.Input)
+            sfile = CurDir() & "\" & ExcelXMLfile2
+            FileOpen(2, sfile, OpenMode.Output)
 
-        Do Until EOF(1)
-            'work with each line here
+            Do Until EOF(1)
+                'work with each line here
 
-            p = LineInput(1)
-            s = ""
-            ind = InStr(p, " ", CompareMethod.Text)
-            ' Each input line is fixed-width. Characters 1–10 hold the frequency and characters
-            ' 12–35 hold the station name.
-            s = Trim(Mid(p, 1, 10))
-            ' Val reads only the leading number and always uses "." as the decimal point, so
-            ' "6070.5 kHz" gives 6070.5 and a line with no leading number gives 0.
-            val1 = Val(s)
-            vall2 = val1.ToString("N3")
-            ' "{0:n}" gives group separators and two decimals in the current culture, so 6070
-            ' becomes "6,070.00" in en-US. This value replaces the one from the line above.
-            vall2 = String.Format("{0:n}", val1)
-
-
-            ' Each input line becomes one Row of three cells: frequency, name, and a fixed "AM"
-            ' mode. Only Row fragments are written here, without the Workbook header shown above.
-            PrintLine(2, cellFirsttag)
-            PrintLine(2, cellOpentag)
-            PrintLine(2, datastarttag & vall2 & dataendtag)    ' Data
-            PrintLine(2, cellClosetag)
+                p = LineInput(1)
+                s = ""
+                ind = InStr(p, " ", CompareMethod.Text)
+                ' Each input line is fixed-width. Characters 1–10 hold the frequency and characters
+                ' 12–35 hold the station name.
+                s = Trim(Mid(p, 1, 10))
+                ' Val reads only the leading number and always uses "." as the decimal point, so
+                ' "6070.5 kHz" gives 6070.5 and a line with no leading number gives 0.
+                val1 = Val(s)
+                vall2 = val1.ToString("N3")
+                ' "{0:n}" gives group separators and two decimals in the current culture, so 6070
+                ' becomes "6,070.00" in en-US. This value replaces the one from the line above.
+                vall2 = String.Format("{0:n}", val1)
 
 
-            s = Trim(Mid(p, 12, 24))
-            PrintLine(2, cellOpentag)
-            PrintLine(2, datastarttag & s & dataendtag)    ' Data
-            PrintLine(2, cellClosetag)
+                ' Each input line becomes one Row of three cells: frequency, name, and a fixed "AM"
+                ' mode. Only Row fragments are written here, without the Workbook header shown above.
+                PrintLine(2, cellFirsttag)
+                PrintLine(2, cellOpentag)
+                PrintLine(2, datastarttag & vall2 & dataendtag)    ' Data
+                PrintLine(2, cellClosetag)
 
-            PrintLine(2, cellOpentag)
-            PrintLine(2, datastarttag & "AM" & dataendtag)    ' Data
-            PrintLine(2, cellClosetag)
 
-            PrintLine(2, cellLasttag)
-        Loop
-        FileClose(1)
-        FileClose(2)
+                ' The name is escaped, so "&" or "<" in it keeps the XML readable.
+                s = Security.SecurityElement.Escape(Trim(Mid(p, 12, 24)))
+                PrintLine(2, cellOpentag)
+                PrintLine(2, datastarttag & s & dataendtag)    ' Data
+                PrintLine(2, cellClosetag)
+
+                PrintLine(2, cellOpentag)
+                PrintLine(2, datastarttag & "AM" & dataendtag)    ' Data
+                PrintLine(2, cellClosetag)
+
+                PrintLine(2, cellLasttag)
+            Loop
+        Finally
+            FileClose(1)
+            FileClose(2)
+        End Try
 
 
     End Sub

@@ -6,10 +6,13 @@ Public Class Form2
 
     ''' <summary>
     ''' Each element stands for a whole mouse INPUT record, with type first and then the mouse
-    ''' fields. Its marshalled size is what SendInput receives as cbSize.
+    ''' fields. Its marshalled size is what SendInput receives as cbSize. type is pointer-sized,
+    ''' as the native record pads it, so the record is 28 bytes in a 32-bit process and 40 in a
+    ''' 64-bit one.
     ''' </summary>
     Private Structure MOUSEINPUT
-        Dim type, dx, dy, mouseData, dwFlags, time As Integer
+        Dim type As IntPtr
+        Dim dx, dy, mouseData, dwFlags, time As Integer
         Dim dwExtraInfo As IntPtr
     End Structure
 
@@ -100,12 +103,12 @@ Public Class Form2
     End Sub
 
     ''' <summary>
-    ''' Clicks the OK button of the top-level RadioFrequency window by messages, without moving the
-    ''' cursor. SendMessage waits until each message is handled, so the click has run when this
-    ''' returns.
+    ''' Clicks the OK button of the RadioFrequency dialog (window class #32770) by messages,
+    ''' without moving the cursor. SendMessage waits until each message is handled, so the click
+    ''' has run when this returns.
     ''' </summary>
     Public Sub FindHelpWindowPos()
-        Dim hw As IntPtr = FindWindow("#32769", "RadioFrequency")
+        Dim hw As IntPtr = FindWindow("#32770", "RadioFrequency")
         If hw <> IntPtr.Zero Then
             Dim button As IntPtr = FindWindowEx(hw, IntPtr.Zero, "Button", "OK")
             If button <> IntPtr.Zero Then

@@ -20,7 +20,7 @@ Module Receiver
     Private output As Stream
 
     Private ReadOnly modeNames As New Dictionary(Of String, String) From {
-        {"0001", "LSB"}, {"0000", "LSB"}, {"0101", "USB"}, {"0201", "AM Wide"}, {"0202", "AM"},
+        {"0001", "LSB"}, {"0101", "USB"}, {"0201", "AM Wide"}, {"0202", "AM"},
         {"0203", "AM Narrow"}, {"0301", "CW"}, {"0302", "CW Narrow"}, {"0401", "RTTY"},
         {"0501", "FM"}, {"0502", "FM Narrow"}, {"0601", "WFM"}}
     ' The virtual port's own mode codes, by CI-V mode byte: LSB 04, USB 03, AM 05, CW 00,
@@ -82,9 +82,9 @@ Module Receiver
         Dim data As List(Of Byte) = frame.GetRange(start + 3, frame.Count - start - 4)
         Dim known As Boolean = True
         Select Case command
-            Case &H0, &H5
+            Case &H5
                 frequency = Bcd(data)
-            Case &H1, &H6
+            Case &H6
                 If data.Count > 0 Then mode = data(0).ToString("X2") & If(data.Count > 1, data(1), CByte(1)).ToString("X2")
             Case &H10
                 If data.Count > 0 AndAlso data(0) < steps.Length Then Console.Error.WriteLine("step " & steps(data(0)))
