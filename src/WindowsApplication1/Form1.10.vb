@@ -18,7 +18,7 @@ Partial Public Class Form1
     Private Sub startscanning()
 
         Dim lastfrequency As String
-        Dim stringfreq, lastfreq, listfreq As String, singlefreq, newfrequency As Double, ss, temp, tempd As String
+        Dim stringfreq, lastfreq, listfreq As String, singlefreq, newfrequency As Double, ss, temp As String
         Dim startfrequency As Double, endfrequency As Double, incfrequency As Double, scandb As Boolean
         Dim mode, oldmode As String, audiooutputelad As Boolean, delaytime, scanselindex As Integer, w As String
         Dim i, o, n, currentlistindex, secondcolonispos, thirdcolonispos As Integer, tx, tx2, tx3, ly As String
@@ -179,7 +179,6 @@ Partial Public Class Form1
         Else
             lastfrequency = ""
             singlefreq = 0
-            tempd = ""
             currentlistindex = 0
             secondcolonispos = 0
             thirdcolonispos = 0
@@ -204,7 +203,6 @@ Partial Public Class Form1
                             ' The first 10 characters of an entry are the frequency field.
                             lastfreq = Trim(Mid(listfreq, 1, 10))
                             singlefreq = Val(lastfreq)
-                            tempd = Replace(lastfreq, ".", "") : tempd = Replace(tempd, ",", "")
                             ' Entries whose frequency text equals lastfrequency are passed over
                             ' with no tuning and no delay. The stop check below still runs for
                             ' them.
@@ -279,7 +277,6 @@ Partial Public Class Form1
                             listfreq = CType(ListBox2.Items.Item(o), String)
                             lastfreq = Trim(Mid(listfreq, 1, 10))
                             singlefreq = Val(lastfreq)
-                            tempd = Replace(lastfreq, ".", "") : tempd = Replace(tempd, ",", "")
                             If Not lastfreq = lastfrequency Then
                                 currentlistindex = InStr(1, listfreq, "<", CompareMethod.Text)
                                 secondcolonispos = InStr(1, listfreq, ">", CompareMethod.Text)
@@ -343,7 +340,6 @@ Partial Public Class Form1
                             listfreq = CType(ListBox4.Items.Item(n), String)
                             lastfreq = Trim(Mid(listfreq, 1, 10))
                             singlefreq = Val(lastfreq)
-                            tempd = Replace(lastfreq, ".", "") : tempd = Replace(tempd, ",", "")
                             If Not lastfreq = lastfrequency AndAlso Not lastfreq = lastfrequency Then
                                 currentlistindex = InStr(1, listfreq, "<", CompareMethod.Text)
                                 secondcolonispos = InStr(1, listfreq, ">", CompareMethod.Text)

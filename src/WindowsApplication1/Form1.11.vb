@@ -360,7 +360,6 @@ Partial Public Class Form1
                     End If
                 Catch ex As Exception 'system.exeption
                 End Try
-                comstrsmeter = st
             End If
         End If
     End Sub

@@ -165,7 +165,6 @@ Partial Public Class Form1
             ' Past 4096 bytes in total the count restarts. With a total of 4090, a further 10
             ' bytes makes 4100 and resets it.
             If byteread > 4096 Then
-                so2 = New StateObject
                 byteread = 0
             End If
 

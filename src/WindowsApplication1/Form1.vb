@@ -38,7 +38,6 @@ Partial Public Class Form1
     Private bteSend(1024 * 64) As Byte
     Private strIPAddress As String = ""
     Private strHostName As String = ""
-    Private so2 As New StateObject
     Private byteread As Integer = 0
 
     Public Sub New()

@@ -70,7 +70,6 @@ Module Module1
     Public ddouble As Double = 0
 
     Public comstrfreq As String = "1000"
-    Public comstrsmeter As String = "0"
     Public comstrmode As String = "0"
     Public timerspeed As Integer = 50
     Public webbrowser As String = ""
