@@ -14,11 +14,6 @@ namespace PCComm
 		[AccessedThroughProperty("OmniRigEngine")]
 		private OmniRigX _OmniRigEngine;
 
-		[DebuggerNonUserCode]
-		public Omni_Rig()
-		{
-		}
-
 		private OmniRigX OmniRigEngine
 		{
 			[DebuggerNonUserCode]
@@ -88,7 +83,7 @@ namespace PCComm
 			if (Rig == null)
 				return;
 			Module1.omnirigstatus = Rig.StatusStr;
-			if (Strings.StrComp(Module1.omnirigstatus, "On-line", CompareMethod.Binary) == 0)
+			if (Module1.omnirigstatus == "On-line")
 				Module1.omnirigstatusOK = true;
 			else
 			{
@@ -116,11 +111,8 @@ namespace PCComm
 			{
 				_OmniRigEngine = (OmniRigX) Interaction.CreateObject("OmniRig.OmniRigX");
 			}
-			catch (Exception exception1)
+			catch (Exception)
 			{
-				ProjectData.SetProjectError(exception1);
-				Exception ex = exception1;
-				ProjectData.ClearProjectError();
 			}
 
 			if (OmniRigEngine != null && OmniRigEngine.InterfaceVersion >= 0x101 && OmniRigEngine.InterfaceVersion <= 0x299)
@@ -141,7 +133,6 @@ namespace PCComm
 			_OmniRigEngine = null;
 			Module1.omnirigstatus = "Off Line";
 			Module1.omnirigstatusOK = false;
-			return;
 		}
 
 		public void SelectRig(int NewRigNo)
@@ -188,43 +179,41 @@ namespace PCComm
 			Module1.omnirigmode = "-";
 			string s;
 			s = Rig.Mode.ToString();
-			if (Strings.StrComp(s, "PM_AM", CompareMethod.Binary) == 0)
+			if (s == "PM_AM")
 				Module1.omnirigmode = "AM";
-			else if (Strings.StrComp(s, "PM_CW_U", CompareMethod.Binary) == 0)
+			else if (s == "PM_CW_U")
 				Module1.omnirigmode = "CW";
-			else if (Strings.StrComp(s, "PM_CW_L", CompareMethod.Binary) == 0)
+			else if (s == "PM_CW_L")
 				Module1.omnirigmode = "CW";
-			else if (Strings.StrComp(s, "PM_SSB_L", CompareMethod.Binary) == 0)
+			else if (s == "PM_SSB_L")
 				Module1.omnirigmode = "LSB";
-			else if (Strings.StrComp(s, "PM_SSB_U", CompareMethod.Binary) == 0)
+			else if (s == "PM_SSB_U")
 				Module1.omnirigmode = "USB";
-			else if (Strings.StrComp(s, "PM_FM", CompareMethod.Binary) == 0)
+			else if (s == "PM_FM")
 				Module1.omnirigmode = "FM";
 		}
 
 		public void SetOmniRigMode(object smode)
 		{
-			object obj;
-			obj = smode;
-			if (Operators.ConditionalCompareObjectEqual(obj, "AM", false))
+			if (Operators.ConditionalCompareObjectEqual(smode, "AM", false))
 				Rig.Mode = RigParamX.PM_AM;
-			else if (Operators.ConditionalCompareObjectEqual(obj, "AM Narrow", false))
+			else if (Operators.ConditionalCompareObjectEqual(smode, "AM Narrow", false))
 				Rig.Mode = RigParamX.PM_AM;
-			else if (Operators.ConditionalCompareObjectEqual(obj, "AM Wide", false))
+			else if (Operators.ConditionalCompareObjectEqual(smode, "AM Wide", false))
 				Rig.Mode = RigParamX.PM_AM;
-			else if (Operators.ConditionalCompareObjectEqual(obj, "CW", false))
+			else if (Operators.ConditionalCompareObjectEqual(smode, "CW", false))
 				Rig.Mode = RigParamX.PM_CW_U;
-			else if (Operators.ConditionalCompareObjectEqual(obj, "CW Narrow", false))
+			else if (Operators.ConditionalCompareObjectEqual(smode, "CW Narrow", false))
 				Rig.Mode = RigParamX.PM_CW_U;
-			else if (Operators.ConditionalCompareObjectEqual(obj, "FM", false))
+			else if (Operators.ConditionalCompareObjectEqual(smode, "FM", false))
 				Rig.Mode = RigParamX.PM_FM;
-			else if (Operators.ConditionalCompareObjectEqual(obj, "FM Narrow", false))
+			else if (Operators.ConditionalCompareObjectEqual(smode, "FM Narrow", false))
 				Rig.Mode = RigParamX.PM_FM;
-			else if (Operators.ConditionalCompareObjectEqual(obj, "WFM", false))
+			else if (Operators.ConditionalCompareObjectEqual(smode, "WFM", false))
 				Rig.Mode = RigParamX.PM_FM;
-			else if (Operators.ConditionalCompareObjectEqual(obj, "USB", false))
+			else if (Operators.ConditionalCompareObjectEqual(smode, "USB", false))
 				Rig.Mode = RigParamX.PM_SSB_U;
-			else if (Operators.ConditionalCompareObjectEqual(obj, "LSB", false))
+			else if (Operators.ConditionalCompareObjectEqual(smode, "LSB", false))
 				Rig.Mode = RigParamX.PM_SSB_L;
 		}
 	}

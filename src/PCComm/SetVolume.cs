@@ -75,7 +75,7 @@ namespace PCComm
 			SuspendLayout();
 			this._Label2.AutoSize = true;
 			this._Label2.BackColor = Color.Yellow;
-			this._Label2.Font = new Font("Microsoft Sans Serif", 8.25f, FontStyle.Bold, GraphicsUnit.Point, Conversions.ToByte(0));
+			this._Label2.Font = new Font("Microsoft Sans Serif", 8.25f, FontStyle.Bold, GraphicsUnit.Point, ((byte)(0)));
 			this._Label2.Location = new Point(257, 19);
 			this._Label2.Name = "Label2";
 			this._Label2.Size = new Size(15, 13);
@@ -128,15 +128,15 @@ namespace PCComm
 			get { return _Label2; }
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			[DebuggerNonUserCode()]
-			set { EventHandler Label2_ClickEventHandler = this.Label2_Click;
+			set {
 				if (_Label2 != null)
 				{
-					_Label2.Click -= Label2_ClickEventHandler;
+					_Label2.Click -= Label2_Click;
 				}
 				_Label2 = value;
 				if (_Label2 != null)
 				{
-					_Label2.Click += Label2_ClickEventHandler;
+					_Label2.Click += Label2_Click;
 				}
 			}
 		}
@@ -147,15 +147,15 @@ namespace PCComm
 			get { return _Label1; }
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			[DebuggerNonUserCode()]
-			set { EventHandler Label1_ClickEventHandler = this.Label1_Click;
+			set {
 				if (_Label1 != null)
 				{
-					_Label1.Click -= Label1_ClickEventHandler;
+					_Label1.Click -= Label1_Click;
 				}
 				_Label1 = value;
 				if (_Label1 != null)
 				{
-					_Label1.Click += Label1_ClickEventHandler;
+					_Label1.Click += Label1_Click;
 				}
 			}
 		}
@@ -166,15 +166,15 @@ namespace PCComm
 			get { return _Button1; }
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			[DebuggerNonUserCode()]
-			set { EventHandler Button1_ClickEventHandler = this.Button1_Click;
+			set {
 				if (_Button1 != null)
 				{
-					_Button1.Click -= Button1_ClickEventHandler;
+					_Button1.Click -= Button1_Click;
 				}
 				_Button1 = value;
 				if (_Button1 != null)
 				{
-					_Button1.Click += Button1_ClickEventHandler;
+					_Button1.Click += Button1_Click;
 				}
 			}
 		}
@@ -185,15 +185,15 @@ namespace PCComm
 			get { return _HScrollBar3; }
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			[DebuggerNonUserCode()]
-			set { ScrollEventHandler HScrollBar3_ScrollEventHandler = this.HScrollBar3_Scroll;
+			set {
 				if (_HScrollBar3 != null)
 				{
-					_HScrollBar3.Scroll -= HScrollBar3_ScrollEventHandler;
+					_HScrollBar3.Scroll -= HScrollBar3_Scroll;
 				}
 				_HScrollBar3 = value;
 				if (_HScrollBar3 != null)
 				{
-					_HScrollBar3.Scroll += HScrollBar3_ScrollEventHandler;
+					_HScrollBar3.Scroll += HScrollBar3_Scroll;
 				}
 			}
 		}
@@ -209,14 +209,14 @@ namespace PCComm
 
 		private void SetVolume_Load(object sender, EventArgs e)
 		{
-			this.Location = new Point((int)System.Math.Round(Module1.Form1Location.X + 780.0), (int)System.Math.Round(Module1.Form1Location.Y + 380.0));
-			SetWindowPos(this.Handle, new System.IntPtr(-1), 0, 0, 0, 0, SWP_NOMOVE + SWP_NOSIZE);
+			this.Location = new Point(Module1.Form1Location.X + 780, Module1.Form1Location.Y + 380);
+			SetWindowPos(this.Handle, new System.IntPtr(HWND_TOPMOST), 0, 0, 0, 0, SWP_NOMOVE + SWP_NOSIZE);
 		}
 
 		private void Button1_Click(object sender, EventArgs e)
 		{
 		    SendMessageW(this.Handle, WM_APPCOMMAND, this.Handle, new System.IntPtr(APPCOMMAND_VOLUME_MUTE));
-			if (Strings.StrComp(Button1.Text, "Mute", CompareMethod.Binary) == 0)
+			if (Button1.Text == "Mute")
 				Button1.Text = "Volume";
 			else
 				Button1.Text = "Mute";
