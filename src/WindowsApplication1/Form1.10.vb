@@ -4,25 +4,16 @@ Namespace WindowsApplication1
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Used as the caption of the mode-error message box.
-    ''' </summary>
-
-#Region "variables"
-
-#End Region
-
-
 #Region "scan"
 
     Private Sub startscanning()
 
         Dim lastfrequency As String
-        Dim stringfreq, lastfreq, listfreq As String, singlefreq, newfrequency As Double, ss, temp As String
-        Dim startfrequency As Double, endfrequency As Double, incfrequency As Double, scandb As Boolean
-        Dim mode, oldmode As String, audiooutputelad As Boolean, delaytime, scanselindex As Integer, w As String
-        Dim i, o, n, currentlistindex, secondcolonispos, thirdcolonispos As Integer, tx, tx2, tx3, ly As String
-        Dim emode, equwer As Boolean
+        Dim lastfreq, listfreq As String, singlefreq, newfrequency As Double
+        Dim startfrequency As Double, endfrequency As Double, scandb As Boolean
+        Dim mode As String, delaytime, scanselindex As Integer
+        Dim i, o, n, modestartpos, modeendpos As Integer, tx, ly As String
+        Dim timer5enabled, interruptscan As Boolean
         Dim valnewfreq As Double
         Dim freqeladd, tempeladd, lastfreqeladd As String
 
@@ -32,7 +23,6 @@ Partial Public Class Form1
 
         startfrequency = Val(txtscanfrom.Text)
         endfrequency = Val(txtscanto.Text)
-        incfrequency = incfreq
         scandb = cbxscandb.Checked
         ' Val reads leading digits only: "500 ms" gives 500, and empty or non-numeric text gives
         ' 0, meaning no delay between steps.
@@ -40,16 +30,12 @@ Partial Public Class Form1
         scanselindex = Val(scanlist.Text)
         lastfrequency = ""
         lastfreqeladd = ""
-        stringfreq = ""
-        temp = ""
-        oldmode = ""
-        audiooutputelad = True
         singlefreq = 0
-        equwer = cbxinterruptscan.Checked
+        interruptscan = cbxinterruptscan.Checked
         freqeladd = ""
 
         ' Captured before Timer5 is switched off so the end of the scan can put it back.
-        emode = Timer5.Enabled
+        timer5enabled = Timer5.Enabled
         ' With both fields empty the limits become 100 and 99. The range scan then always fails
         ' the limit check below, while a list scan ignores them.
         If startfrequency = 0 Then startfrequency = 100
@@ -100,7 +86,7 @@ Partial Public Class Form1
         ' Elad scanning always runs with timed steps; the per-step message box is turned off.
         If eladscanning = True Then
             cbxinterruptscan.Checked = False
-            equwer = False
+            interruptscan = False
         End If
         ' Neither TCP forwarding option may be active while scanning.
         If SendSW2FreqToIcom = True Or sendfinetunedfreqtosw2 = True Then
@@ -157,7 +143,7 @@ Partial Public Class Form1
                 Application.DoEvents()
                 ' In interrupt mode each step waits on a modal box until the user continues.
                 ' Otherwise the step waits delaytime milliseconds.
-                If equwer = True Then
+                If interruptscan = True Then
                     MsgBox((newfrequency - incfreq).ToString("f2"))
                 Else
                     System.Threading.Thread.Sleep(delaytime)
@@ -179,13 +165,10 @@ Partial Public Class Form1
         Else
             lastfrequency = ""
             singlefreq = 0
-            currentlistindex = 0
-            secondcolonispos = 0
-            thirdcolonispos = 0
+            modestartpos = 0
+            modeendpos = 0
             listfreq = ""
             mode = ""
-            ss = ""
-            temp = ""
             ' scanlist picks ListBox1, ListBox2 or ListBox4 by 1, 2 or 3. Any other value scans
             ' nothing and goes straight to the cleanup.
             Select Case scanselindex
@@ -207,14 +190,14 @@ Partial Public Class Form1
                             ' with no tuning and no delay. The stop check below still runs for
                             ' them.
                             If Not lastfreq = lastfrequency Then
-                                currentlistindex = InStr(1, listfreq, "<", CompareMethod.Text)
-                                secondcolonispos = InStr(1, listfreq, ">", CompareMethod.Text)
-                                If currentlistindex > 0 And secondcolonispos > 0 Then
+                                modestartpos = InStr(1, listfreq, "<", CompareMethod.Text)
+                                modeendpos = InStr(1, listfreq, ">", CompareMethod.Text)
+                                If modestartpos > 0 And modeendpos > 0 Then
                                     Try
                                         ' The mode is the text between "<" and ">": "<AM>" gives
                                         ' "AM". If ">" comes before "<", the length is negative,
                                         ' Mid throws, and the message below is shown instead.
-                                        mode = Mid(listfreq, currentlistindex + 1, secondcolonispos - (currentlistindex + 1))
+                                        mode = Mid(listfreq, modestartpos + 1, modeendpos - (modestartpos + 1))
                                         SetMode(mode)
                                     Catch ex As Exception
                                         FlexibleMessageBox.Show("There is a "" < "" or "" > "" char you Input." + vbCrLf + vbCrLf + _
@@ -245,7 +228,7 @@ Partial Public Class Form1
                                     lastfreqeladd = RXFreqSet & listfreq & tempeladd & ";"
                                     sw2sendfreqrx2(lastfreqeladd)
                                 End If
-                                If equwer = True Then
+                                If interruptscan = True Then
                                     ly = Mid(listfreq, 11, 23)
                                     tx = Mid(listfreq, 1, 10)
                                     TextBox2.Text = Trim(tx) : TextBox3.Text = ""
@@ -278,11 +261,11 @@ Partial Public Class Form1
                             lastfreq = Trim(Mid(listfreq, 1, 10))
                             singlefreq = Val(lastfreq)
                             If Not lastfreq = lastfrequency Then
-                                currentlistindex = InStr(1, listfreq, "<", CompareMethod.Text)
-                                secondcolonispos = InStr(1, listfreq, ">", CompareMethod.Text)
-                                If currentlistindex > 0 And secondcolonispos > 0 Then
+                                modestartpos = InStr(1, listfreq, "<", CompareMethod.Text)
+                                modeendpos = InStr(1, listfreq, ">", CompareMethod.Text)
+                                If modestartpos > 0 And modeendpos > 0 Then
                                     Try
-                                        mode = Mid(listfreq, currentlistindex + 1, secondcolonispos - (currentlistindex + 1))
+                                        mode = Mid(listfreq, modestartpos + 1, modeendpos - (modestartpos + 1))
                                         SetMode(mode)
                                     Catch ex As Exception
                                         FlexibleMessageBox.Show("There is a "" < "" or "" > "" char you Input." + vbCrLf + vbCrLf + _
@@ -308,7 +291,7 @@ Partial Public Class Form1
                                     lastfreqeladd = RXFreqSet & listfreq & tempeladd & ";"
                                     sw2sendfreqrx2(lastfreqeladd)
                                 End If
-                                If equwer = True Then
+                                If interruptscan = True Then
                                     ly = Mid(listfreq, 11, 23)
                                     tx = Mid(listfreq, 1, 10)
                                     TextBox2.Text = Trim(tx) : TextBox3.Text = ""
@@ -340,12 +323,12 @@ Partial Public Class Form1
                             listfreq = CType(ListBox4.Items.Item(n), String)
                             lastfreq = Trim(Mid(listfreq, 1, 10))
                             singlefreq = Val(lastfreq)
-                            If Not lastfreq = lastfrequency AndAlso Not lastfreq = lastfrequency Then
-                                currentlistindex = InStr(1, listfreq, "<", CompareMethod.Text)
-                                secondcolonispos = InStr(1, listfreq, ">", CompareMethod.Text)
-                                If currentlistindex > 0 And secondcolonispos > 0 Then
+                            If Not lastfreq = lastfrequency Then
+                                modestartpos = InStr(1, listfreq, "<", CompareMethod.Text)
+                                modeendpos = InStr(1, listfreq, ">", CompareMethod.Text)
+                                If modestartpos > 0 And modeendpos > 0 Then
                                     Try
-                                        mode = Mid(listfreq, currentlistindex + 1, secondcolonispos - (currentlistindex + 1))
+                                        mode = Mid(listfreq, modestartpos + 1, modeendpos - (modestartpos + 1))
                                         SetMode(mode)
                                     Catch ex As Exception
                                         FlexibleMessageBox.Show("There is a "" < "" or "" > "" char you Input." + vbCrLf + vbCrLf + _
@@ -371,7 +354,7 @@ Partial Public Class Form1
                                     lastfreqeladd = RXFreqSet & listfreq & tempeladd & ";"
                                     sw2sendfreqrx2(lastfreqeladd)
                                 End If
-                                If equwer = True Then
+                                If interruptscan = True Then
                                     ly = Mid(listfreq, 11, 23)
                                     tx = Mid(listfreq, 1, 10)
                                     TextBox2.Text = Trim(tx) : TextBox3.Text = ""
@@ -409,7 +392,7 @@ Partial Public Class Form1
         cbxinterruptscan.Checked = False
         cbxscandb.Checked = False
         ' When called from Button11_Click, Timer5 was already off, so this leaves it off.
-        Timer5.Enabled = emode 'back to M/D Timer is used or not ..
+        Timer5.Enabled = timer5enabled 'back to M/D Timer is used or not ..
     End Sub
 
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
@@ -427,15 +410,15 @@ Partial Public Class Form1
             Timer3.Enabled = False
             Timer5.Enabled = False
             Timer6.Enabled = False
-            Dim scandb As Boolean = cbxscandb.Checked, equwer As Boolean = cbxinterruptscan.Checked
+            Dim scandb As Boolean = cbxscandb.Checked, interruptscan As Boolean = cbxinterruptscan.Checked
             For n As Integer = 0 To repeats - 1
                 ' Shows the passes left: for 3 repeats it shows "Stop 3", "Stop 2", "Stop 1".
-                Button9.Text = "Stop " & (repeats - n.ToString)
+                Button9.Text = "Stop " & (repeats - n)
                 ' Checked before each pass. It is set by the Stop button or by the limit error in
                 ' startscanning.
                 If RepeatError = True Then Exit For
                 ' Each pass clears both options at its end: every pass scans as selected at Start.
-                cbxscandb.Checked = scandb : cbxinterruptscan.Checked = equwer
+                cbxscandb.Checked = scandb : cbxinterruptscan.Checked = interruptscan
                 startscanning() 'start the scan..
             Next
             ' Cleared so the next Start is not stopped at once.
@@ -506,7 +489,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Label53_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label53.Click
-        Dim lookfortb, tempos As String, tb As TextBox
+        Dim lookfortb As String
 
         ' Clears TextBox5 through TextBox12 by name. Only direct children of the form are
         ' searched, so a box of that name inside a panel is not cleared.
@@ -514,8 +497,7 @@ Partial Public Class Form1
             lookfortb = "TextBox" + n.ToString
             For Each ctl As Control In Me.Controls
                 If TypeOf ctl Is TextBox Then
-                    tempos = CType(ctl, TextBox).Name
-                    If tempos = lookfortb Then ctl.Text = ""
+                    If ctl.Name = lookfortb Then ctl.Text = ""
                 End If
             Next
         Next

@@ -1,6 +1,5 @@
 Imports System
 Imports System.Collections.Generic
-Imports System.String
 Imports System.IO
 Imports System.Diagnostics
 Imports System.Threading
@@ -340,7 +339,7 @@ Partial Public Class Form1
         If comm.comPort.IsOpen = True Then
             comm.Message = Msg
             comm.Type = CommManager.MessageType.Normal 'Normal
-            comm.WriteData(CStr(Msg))
+            comm.WriteData(Msg)
             System.Threading.Thread.Sleep(20)   'wait...
             If Len(rtbDisplay.Text) > 2 Then
                 Try
@@ -390,7 +389,7 @@ Partial Public Class Form1
         If comm.comPort.IsOpen And RadioConnected = True Then ' Normal - Reading Frequency -- SERIAL PORT
             comm.Message = strtasto1
             comm.Type = CommManager.MessageType.Normal 'Normal
-            comm.WriteData(CStr(strtasto1)) ' + 00 
+            comm.WriteData(strtasto1)
             System.Threading.Thread.Sleep(10)   'wait...
             inputstrstart = InStr(rtbDisplay.Text, strtasto2, vbTextCompare)
             If inputstrstart = 16 Then
@@ -406,8 +405,7 @@ Partial Public Class Form1
                     i = Val(temp) / 100
                     TextBox51.Text = i.ToString("N2")
 
-                    temp = Strings.Trim(temp) + "0"
-                    txtSend.Text = CStr(i * 1000.ToString)
+                    txtSend.Text = CStr(i * 1000)
 
                     'Read MODE when Frequency is read.
                     ReadEladMode(modestr)
@@ -472,11 +470,9 @@ Partial Public Class Form1
             If freqstr.Contains(RXFreqSet) And hldtcpfreq <> freqstr Then
 
                 If Len(freqstr) = 16 Then ' This is the normal received data lenght.
-                    'Check Received Data if are correct HEX.
-                    'Data are verified and received ok now.
                     Dim frq As Double
-                    frq = Mid(freqstr, 6, 10) ' this is ok > cut 123.456,78 > Hz + HexCode
-                    If frq > 999.999 Then frq = frq / 1000 ' NEW
+                    frq = Mid(freqstr, 6, 10) ' cut 123.456,78 > Hz + HexCode
+                    If frq > 999.999 Then frq = frq / 1000
 
                     freqstr = frq.ToString("f2") ' Freq has 2 Decimal
                     freqstr = Strings.Replace(freqstr, ",", ".")
@@ -509,7 +505,7 @@ Partial Public Class Form1
             Else ' ####### SEND MODE REQUEST to the SW2-ELAD-DUO  ########
                 ' Asked after a frequency reply only, so one request goes out a tick and two
                 ' replies never arrive in one read, which no branch here could take apart.
-                If freqstr <> hldeladmode And freqstr.Contains(RXFreqSet) Then ' Read elad mode and 
+                If freqstr <> hldeladmode And freqstr.Contains(RXFreqSet) Then
                     'Request the MODE to the DUO RX2 receiver.
                     txttcpSend.Text = RXModeRequest
                     Dim trd_req2 As New Thread(AddressOf SendStart)

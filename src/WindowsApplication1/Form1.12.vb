@@ -5,7 +5,6 @@ Imports System.Runtime.InteropServices
 Imports System.IO
 Imports System.Math
 Imports System.IO.Ports
-Imports System.Drawing.SystemIcons
 
 Namespace WindowsApplication1
 Partial Public Class Form1
@@ -28,8 +27,7 @@ Partial Public Class Form1
 #Region "Button19 OPEN + RadioButtons + Images:"
 
     Private Sub Button19_Click(sender As Object, e As EventArgs) Handles Button19.Click
-        Dim sessionfile As String
-        Dim songline As String = LoadSessionFile(CurDir() & "\Work Folder")
+        Dim sessionfile As String = LoadSessionFile(CurDir() & "\Work Folder")
         Dim readvalue As String = ""
         Dim recordfield As String = ""
         Dim ok2 As Boolean = False
@@ -41,17 +39,16 @@ Partial Public Class Form1
         Try
             ' An empty string from LoadSessionFile means nothing was chosen. Leave without
             ' touching any field.
-            If songline = "" Then
+            If sessionfile = "" Then
                 Exit Sub
             End If
 
-            FlexibleMessageBox.Show("Selected: " & songline & vbNewLine & "Filename: " & Path.GetFileName(songline) & vbNewLine &
-                                    "Located in: " & Path.GetDirectoryName(songline) & vbNewLine & "File extension: " &
-                                    Path.GetExtension(songline) & vbNewLine & "File created on: " & File.GetCreationTime(songline) & vbNewLine &
-                                    "File last written to on: " & File.GetLastWriteTime(songline),
+            FlexibleMessageBox.Show("Selected: " & sessionfile & vbNewLine & "Filename: " & Path.GetFileName(sessionfile) & vbNewLine &
+                                    "Located in: " & Path.GetDirectoryName(sessionfile) & vbNewLine & "File extension: " &
+                                    Path.GetExtension(sessionfile) & vbNewLine & "File created on: " & File.GetCreationTime(sessionfile) & vbNewLine &
+                                    "File last written to on: " & File.GetLastWriteTime(sessionfile),
                                     AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Me.txtsavesession.Text = Path.GetFileNameWithoutExtension(songline)
-            sessionfile = songline
+            Me.txtsavesession.Text = Path.GetFileNameWithoutExtension(sessionfile)
             Try
                 If My.Computer.FileSystem.FileExists(sessionfile) Then
                     FileOpen(1, sessionfile, OpenMode.Input)
@@ -244,7 +241,7 @@ Partial Public Class Form1
             TB = "TextBox" + n.ToString
             For Each ctrl As Control In GroupBox3.Controls
                 If TypeOf ctrl Is TextBox Then
-                    Select Case CType(ctrl, TextBox).Name
+                    Select Case ctrl.Name
                         Case TB
                             ctrl.Text = ""
 
@@ -268,7 +265,7 @@ Partial Public Class Form1
             TB = "TextBox" + n.ToString
             For Each ctrl As Control In GroupBox3.Controls
                 If TypeOf ctrl Is TextBox Then
-                    Select Case CType(ctrl, TextBox).Name
+                    Select Case ctrl.Name
                         Case TB
                             ctrl.Text = ""
 
@@ -292,7 +289,7 @@ Partial Public Class Form1
             TB = "TextBox" + n.ToString
             For Each ctrl As Control In Panel3.Controls
                 If TypeOf ctrl Is TextBox Then
-                    Select Case CType(ctrl, TextBox).Name
+                    Select Case ctrl.Name
                         Case TB
                             ctrl.Text = ""
 
@@ -316,7 +313,7 @@ Partial Public Class Form1
             TB = "TextBox" + n.ToString
             For Each ctrl As Control In Panel3.Controls
                 If TypeOf ctrl Is TextBox Then
-                    Select Case CType(ctrl, TextBox).Name
+                    Select Case ctrl.Name
                         Case TB
                             ctrl.Text = ""
 

@@ -188,7 +188,7 @@ Partial Public Class Form1
                     s = "TextBox" & cc.ToString
                     For Each cnt As Control In Panel3.Controls
                         If TypeOf cnt Is TextBox Then
-                            Dim txbname As String = DirectCast(cnt, TextBox).Name
+                            Dim txbname As String = cnt.Name
                             If txbname = s Then
                                 cnt.Text = ""
                             End If

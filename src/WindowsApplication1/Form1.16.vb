@@ -131,8 +131,7 @@ Partial Public Class Form1
                 Dim childName As String = "Label" & i.ToString
                 For Each tt As Control In Panel10.Controls
                     If TypeOf tt Is Label Then
-                        Dim c As Label = tt
-                        If c.Name = childName Then
+                        If tt.Name = childName Then
                             tt.Visible = False
                         End If
                     End If
@@ -144,8 +143,7 @@ Partial Public Class Form1
                 Dim childName As String = "Label" & i.ToString
                 For Each tt As Control In Panel10.Controls
                     If TypeOf tt Is Label Then
-                        Dim c As Label = tt
-                        If c.Name = childName Then
+                        If tt.Name = childName Then
                             tt.Text = ""
                         End If
                     End If
@@ -357,8 +355,7 @@ Partial Public Class Form1
                 Dim childName As String = "Label" & i.ToString
                 For Each tt As Control In Panel10.Controls
                     If TypeOf tt Is Label Then
-                        Dim c As Label = tt
-                        If c.Name = childName Then
+                        If tt.Name = childName Then
                             tt.Visible = False
                         End If
                     End If
@@ -368,8 +365,7 @@ Partial Public Class Form1
                 Dim childName As String = "Label" & i.ToString
                 For Each tt As Control In Panel10.Controls
                     If TypeOf tt Is Label Then
-                        Dim c As Label = tt
-                        If c.Name = childName Then
+                        If tt.Name = childName Then
                             tt.Text = ""
                         End If
                     End If

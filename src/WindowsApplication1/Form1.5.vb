@@ -242,7 +242,7 @@ Partial Public Class Form1
             For Each parentCtrl In Me.Controls
                 If TypeOf parentCtrl Is TextBox Then
                     Dim parentctrltext As String
-                    parentctrltext = DirectCast(parentCtrl, TextBox).Name
+                    parentctrltext = parentCtrl.Name
                     If parentctrltext = text Then
                         parentCtrl.Text = ""
                     End If
@@ -407,7 +407,7 @@ Partial Public Class Form1
             For Each c As Control In GroupBox3.Controls
                 If TypeOf c Is TextBox Then
                     Dim ctrlstr As String
-                    ctrlstr = DirectCast(c, TextBox).Name
+                    ctrlstr = c.Name
                     If ctrlstr = findstr Then
                         byposfields(ii - 16) = c
                     End If
@@ -422,7 +422,7 @@ Partial Public Class Form1
             For Each c As Control In GroupBox3.Controls
                 If TypeOf c Is TextBox Then
                     Dim ctrlstr As String
-                    ctrlstr = DirectCast(c, TextBox).Name
+                    ctrlstr = c.Name
                     If ctrlstr = findstr Then
                         byDelimiter(ii - 24) = c
                     End If
@@ -438,7 +438,7 @@ Partial Public Class Form1
             For Each c As Control In Panel3.Controls
                 If TypeOf c Is TextBox Then
                     Dim ctrlstr As String
-                    ctrlstr = DirectCast(c, TextBox).Name
+                    ctrlstr = c.Name
                     If ctrlstr = findstr Then
                         yourrecfields(ii - 32) = c
                     End If
@@ -451,7 +451,7 @@ Partial Public Class Form1
             For Each c As Control In Panel3.Controls
                 If TypeOf c Is TextBox Then
                     Dim ctrlstr As String
-                    ctrlstr = DirectCast(c, TextBox).Name
+                    ctrlstr = c.Name
                     If ctrlstr = findstr Then
                         localrecfields(ii - 40) = c
                     End If

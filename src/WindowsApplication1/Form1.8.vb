@@ -83,7 +83,7 @@ Partial Public Class Form1
                 cntrlName = "TextBox" & i.ToString
                 For Each ctl As Control In Me.Controls
                     If TypeOf ctl Is TextBox Then
-                        Dim ctrlname As String = CType(ctl, TextBox).Name
+                        Dim ctrlname As String = ctl.Name
                         If ctrlname = cntrlName Then
                             ctl.Visible = True
                             ctl.Text = ""
@@ -97,7 +97,7 @@ Partial Public Class Form1
                 cntrlName = "Label" & i.ToString
                 For Each ctl As Control In Me.Controls
                     If TypeOf ctl Is Label Then
-                        Dim ctrlname As String = CType(ctl, Label).Name
+                        Dim ctrlname As String = ctl.Name
                         If ctrlname = cntrlName Then
                             ctl.Visible = True
                         End If
@@ -138,7 +138,7 @@ Partial Public Class Form1
                 cntrlName = "TextBox" & i.ToString
                 For Each ctl As Control In Me.Controls
                     If TypeOf ctl Is TextBox Then
-                        Dim ctrlname As String = CType(ctl, TextBox).Name
+                        Dim ctrlname As String = ctl.Name
                         If ctrlname = cntrlName Then
                             ctl.Visible = False  '' Hide
                         End If
@@ -151,7 +151,7 @@ Partial Public Class Form1
                 cntrlName = "Label" & i.ToString
                 For Each ctl As Control In Me.Controls
                     If TypeOf ctl Is Label Then
-                        Dim ctrlname As String = CType(ctl, Label).Name
+                        Dim ctrlname As String = ctl.Name
                         If ctrlname = cntrlName Then
                             ctl.Visible = False
                         End If
@@ -338,7 +338,7 @@ Partial Public Class Form1
             ctrname = "TextBox" & cntrlname1stdot.ToString
             For Each ctl2 As Control In Me.Controls
                 If TypeOf ctl2 Is TextBox Then
-                    Dim ctrlname2 As String = CType(ctl2, TextBox).Name
+                    Dim ctrlname2 As String = ctl2.Name
                     If ctrlname2 = ctrname Then
                         info1stdot = ctl2.Text
                         Select Case cntrlname1stdot
@@ -444,7 +444,7 @@ Partial Public Class Form1
             info1 = "TextBox" & x2.ToString
             For Each ctl1 As Control In Me.Controls
                 If TypeOf ctl1 Is TextBox Then
-                    Dim ctrlname1 As String = CType(ctl1, TextBox).Name
+                    Dim ctrlname1 As String = ctl1.Name
                     If ctrlname1 = info1 Then
                         info2 = ctl1.Text
                         ' Check for Frequency Field
@@ -613,7 +613,7 @@ Partial Public Class Form1
                 cntrlName = "TextBox" & i.ToString
                 For Each ctl As Control In Me.Controls
                     If TypeOf ctl Is TextBox Then
-                        Dim ctrlname As String = CType(ctl, TextBox).Name
+                        Dim ctrlname As String = ctl.Name
                         If ctrlname = cntrlName Then
                             ctl.Visible = False  '' Hide
                         End If
@@ -626,7 +626,7 @@ Partial Public Class Form1
                 cntrlName = "Label" & i.ToString
                 For Each ctl As Control In Me.Controls
                     If TypeOf ctl Is Label Then
-                        Dim ctrlname As String = CType(ctl, Label).Name
+                        Dim ctrlname As String = ctl.Name
                         If ctrlname = cntrlName Then
                             ctl.Visible = False
                         End If

@@ -15,17 +15,16 @@ Partial Public Class Form1
     ' ------------------------------------- form end -----------------------------------
 
     Private Sub Button10_Click(sender As Object, e As EventArgs)
-        Dim cellFirsttag = "        -<Row>"
-        Dim cellLasttag = "         </Row>"
+        Dim rowOpentag = "        -<Row>"
+        Dim rowClosetag = "         </Row>"
         Dim cellOpentag = "            -<Cell>"
         Dim cellClosetag = "            </Cell>"
         Dim datastarttag = "               <Data ss:Type=""String"">"
         Dim dataendtag = "</Data>"
-        Dim ExcelXMLfile = "Frequency.txt"
-        Dim ExcelXMLfile2 = "WorlddB.xml"
+        Dim frequencyfile = "Frequency.txt"
+        Dim ExcelXMLfile = "WorlddB.xml"
         Dim s As String
         Dim sfile As String
-        Dim sdata As String
         Dim val1 As Double
         Dim vall2 As String
 
@@ -61,19 +60,17 @@ Partial Public Class Form1
         'Open File
 
         Dim p As String = ""
-        Dim ind As Integer = 0
         val1 = 0
-        sdata = ""
         vall2 = ""
 
-        sfile = sfile & "\" & ExcelXMLfile
+        sfile = sfile & "\" & frequencyfile
         ' Handles 1 and 2 are VB file numbers. They must not be open elsewhere while this runs.
         ' Both files live in the current directory, so the export depends on where the program was
         ' started.
         ' Both are closed in Finally, so an error leaves neither file number in use.
         Try
             FileOpen(1, sfile, OpenMode.Input)
-            sfile = CurDir() & "\" & ExcelXMLfile2
+            sfile = CurDir() & "\" & ExcelXMLfile
             FileOpen(2, sfile, OpenMode.Output)
 
             Do Until EOF(1)
@@ -81,7 +78,6 @@ Partial Public Class Form1
 
                 p = LineInput(1)
                 s = ""
-                ind = InStr(p, " ", CompareMethod.Text)
                 ' Each input line is fixed-width. Characters 1–10 hold the frequency and characters
                 ' 12–35 hold the station name.
                 s = Trim(Mid(p, 1, 10))
@@ -96,7 +92,7 @@ Partial Public Class Form1
 
                 ' Each input line becomes one Row of three cells: frequency, name, and a fixed "AM"
                 ' mode. Only Row fragments are written here, without the Workbook header shown above.
-                PrintLine(2, cellFirsttag)
+                PrintLine(2, rowOpentag)
                 PrintLine(2, cellOpentag)
                 PrintLine(2, datastarttag & vall2 & dataendtag)    ' Data
                 PrintLine(2, cellClosetag)
@@ -112,7 +108,7 @@ Partial Public Class Form1
                 PrintLine(2, datastarttag & "AM" & dataendtag)    ' Data
                 PrintLine(2, cellClosetag)
 
-                PrintLine(2, cellLasttag)
+                PrintLine(2, rowClosetag)
             Loop
         Finally
             FileClose(1)
@@ -217,10 +213,10 @@ Partial Public Class Form1
             ' The form is enlarged to at least 1132 x 595 before Panel2 is shown, so its pictures
             ' fit.
             If form1sizexy.X < 1132 Then
-                form1sizexy.X = "1132"  ' minimum Client size, else pictures are not visible
+                form1sizexy.X = 1132  ' minimum Client size, else pictures are not visible
             End If
             If form1sizexy.Y < 595 Then
-                form1sizexy.Y = "595"
+                form1sizexy.Y = 595
             End If
             Size = form1sizexy
 
@@ -323,12 +319,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub cbostep_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbostep.SelectedIndexChanged
-        Dim EQUAL As String = cbostep.Text
         Dim msg As String = ""
 
         ' The cases must match the combo item text exactly, including "2,5". Any other text leaves
         ' msg empty and keeps the previous incfreq.
-        Select Case EQUAL
+        Select Case cbostep.Text
             Case "Step 10Hz"
                 ' This is an Icom CI-V frame. FE FE is the preamble, then the radio address, E0 as
                 ' the controller address, command 10 (tuning step), a step code from 00 to 04, and
@@ -369,8 +364,5 @@ Partial Public Class Form1
 
     End Sub
 
-
-#Region "Form1 Interface"
-#End Region
 End Class
 End Namespace
