@@ -63,9 +63,7 @@ Partial Public Class Form1
             Next info
         Next adapter
 
-        Dim currentName As String = ""
-        ' Nothing assigned to an Integer gives 0.
-        Dim lCounter1 As Integer = Nothing
+        Dim lCounter1 As Integer = 0
         Dim commandline As String = ""
         Dim propPathCur = CurDir()
         Dim directconnect As Boolean = False
@@ -209,10 +207,9 @@ Partial Public Class Form1
         End If
 
         form1sizexy = Me.Size
-        ' The size is always forced to 1565 x 767; nothing from the file changes it. The strings
-        ' are converted to Integer on assignment.
-        form1sizexy.X = "1565"
-        form1sizexy.Y = "767"
+        ' The size is always forced to 1565 x 767; nothing from the file changes it.
+        form1sizexy.X = 1565
+        form1sizexy.Y = 767
         Me.Size = form1sizexy
         form1lastxy = Me.Size
 

@@ -13,8 +13,8 @@ Partial Public Class Form1
     Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox6.SelectedIndexChanged
 
         form1sizexy = (Me.Size)
-        If form1sizexy.X < 739 Then form1sizexy.X = "739"
-        If form1sizexy.Y < 678 Then form1sizexy.Y = "678"
+        If form1sizexy.X < 739 Then form1sizexy.X = 739
+        If form1sizexy.Y < 678 Then form1sizexy.Y = 678
         Me.Size = (form1sizexy)
 
 
@@ -442,14 +442,12 @@ Partial Public Class Form1
     Private Sub InsertDec(ByVal frac)
 
         Dim f As String = frac
-        Dim xf As Double
         Dim f1 As Double
         Dim df As Double
 
         ' frac is converted to Boolean here, so an all-zero fraction such as "00" is False and
         ' leaves shex5 untouched. A non-numeric fraction raises an error at this test.
         If frac Then
-            xf = Val(f)
             f1 = Val(shex5(1))   '  xx.
             df = Val(Mid(f, 1, 2))   '  .x
 
@@ -489,12 +487,11 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Turns the frequency text in hs into five two-digit pairs in shex5, least significant pair
-    ''' first. It then sends comhex, the pairs and stophex. Example: "7050.5" gives 00 05 50 07 00,
+    ''' first. It then sends comhex, the pairs and stophex. Example: "7050.5" gives 00 05 05 07 00,
     ''' and "145500" gives 00 00 50 45 01.
     ''' </summary>
     Private Sub SendHexStr(ByVal hs)
 
-        Dim freqdec As Double
         Dim flen As Integer
         Dim xx, x3, x4, xf10, x1 As Integer
         Dim fra As Boolean
@@ -508,7 +505,7 @@ Partial Public Class Form1
         sf1 = ""
         frastr = ""
         flenstr = 0
-        fra = 0
+        fra = False
 
         ' The reset is required. Later steps skip zero digits and rely on "00" already being in
         ' place, and InsertDec reads shex5(1) as a number.
@@ -536,7 +533,6 @@ Partial Public Class Form1
             fra = Not (fra)
         End If
 
-        freqdec = 0
         xx = 1
         flen = Len(xs)
 
@@ -588,7 +584,7 @@ Partial Public Class Form1
         If flen = 3 Then
             ' The last integer digit goes in the high half of shex5(1), and InsertDec later adds
             ' the first fraction digit to it. Example: "145.5" gives shex5(1) = "50", then "55".
-            If xf10 * 10 > 0 Then shex5(4 - xx) = CStr(xf10 * (10).ToString)
+            If xf10 * 10 > 0 Then shex5(4 - xx) = CStr(xf10 * 10)
             If fra Then Call InsertDec(frastr)
         End If
 
@@ -601,10 +597,10 @@ Partial Public Class Form1
             End If
 
             ' When x1 is 0 the pair keeps the "00" set at the top, but xx still advances.
-            If x1 > 0 Then shex5(4 - xx) = csp.ToString
+            If x1 > 0 Then shex5(4 - xx) = csp
             xx = xx + 1
 
-            If xf10 * 10 > 0 Then shex5(4 - xx) = CStr(xf10 * (10).ToString)
+            If xf10 * 10 > 0 Then shex5(4 - xx) = CStr(xf10 * 10)
             If fra Then Call InsertDec(frastr)
         End If
 
@@ -624,16 +620,16 @@ Partial Public Class Form1
                 csp = x1.ToString
             End If
 
-            If x1 > 0 Then shex5(4 - xx) = csp.ToString
+            If x1 > 0 Then shex5(4 - xx) = csp
             xx = xx + 1
 
-            If xf10 * 10 > 0 Then shex5(4 - xx) = CStr(xf10 * (10).ToString)
+            If xf10 * 10 > 0 Then shex5(4 - xx) = CStr(xf10 * 10)
             If fra Then Call InsertDec(frastr)
         End If
 
         csp = ""
         For i = 0 To 4
-            csp = csp & shex5(i).ToString & " "
+            csp = csp & shex5(i) & " "
         Next
 
         ' The pairs string ends with a space, so stophex follows after one space.

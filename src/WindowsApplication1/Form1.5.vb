@@ -95,7 +95,7 @@ Partial Public Class Form1
             PrintLine(3, Form1Location.X.ToString("0"))
             PrintLine(3, Form1Location.Y.ToString("0"))
             PrintLine(3, ComboBox6.Text)
-            PrintLine(3, IcomHexID.ToString)
+            PrintLine(3, IcomHexID)
             PrintLine(3, timerspeed.ToString)
             PrintLine(3, webbrowser)
             PrintLine(3, execute1)
@@ -120,8 +120,7 @@ Partial Public Class Form1
                 PrintLine(2, recordstr)
             Next
             FileClose(2)
-            Dim result5 As DialogResult
-            result5 = FlexibleMessageBox.Show("[ Saved Radio Stations ] saved in ""SavedRec.txt"" File.")
+            FlexibleMessageBox.Show("[ Saved Radio Stations ] saved in ""SavedRec.txt"" File.")
         End If
     End Sub
     Private Sub LoadFrequencies()
@@ -129,28 +128,26 @@ Partial Public Class Form1
         ' A visible TextBox5 means the input fields are open. Reloading would replace the list
         ' under them, so the load is refused.
         If TextBox5.Visible Then
-            Dim result6 As DialogResult
-            result6 = FlexibleMessageBox.Show("Close the Input Fields. Click on [ Input ].")
+            FlexibleMessageBox.Show("Close the Input Fields. Click on [ Input ].")
             Exit Sub
         End If
 
         Dim filesave As String
         Dim records, posrec, count2 As Integer
         Dim findstr As String
-        Dim result3 As DialogResult
         filesave = CurDir()
         records = 0
         posrec = 6
         count2 = 0
 
-        Dim recordstr, recordstr2, findwdb As String
+        Dim recordstr, recordstr2, separator As String
         recordstr = ""
         findstr = ""
         recordstr2 = ""
 
         ' Splitting on this character and joining the parts back removes every underscore, so
         ' "A_B_C" becomes "ABC".
-        findwdb = "_"
+        separator = "_"
         Button3.BackColor = Color.Gainsboro
         Label51.Text = ""
         filesave = filesave & "\Frequency.txt"
@@ -199,7 +196,7 @@ Partial Public Class Form1
                     If recordstr > "" Then
                         recordstr2 = ""
                         findstr = recordstr
-                        s2 = findstr.Split(findwdb)
+                        s2 = findstr.Split(separator)
                         Dim value As String
                         For Each value In s2
                             recordstr2 = recordstr2 & value
@@ -212,7 +209,7 @@ Partial Public Class Form1
             ProgressBar1.Visible = False
         Else
             ProgressBar1.Visible = False
-            result3 = FlexibleMessageBox.Show("File: " & filesave & " not found!")
+            FlexibleMessageBox.Show("File: " & filesave & " not found!")
         End If
         Exit Sub
     End Sub
@@ -222,8 +219,6 @@ Partial Public Class Form1
         Dim ii As Integer
         Dim changedrecstr As String
         Dim lastrecfield, tempfield As String
-        Dim findwdb As String
-        Dim posrec As Integer
         Dim pattern As String
         Dim text As String
         Dim parentCtrl As Control
@@ -231,8 +226,6 @@ Partial Public Class Form1
         changedrecstr = ""
         lastrecfield = ""
         tempfield = ""
-        findwdb = "_"
-        posrec = 1
 
         pattern = "TextBox"
         ' Only controls placed directly on the form are searched, so a TextBox5 to TextBox12
@@ -314,9 +307,9 @@ Partial Public Class Form1
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
 
         form1sizexy = Size
-        ' The strings convert implicitly to Integer, giving a fixed 1565 x 767 window.
-        form1sizexy.X = "1565"
-        form1sizexy.Y = "767"
+        ' A fixed 1565 x 767 window.
+        form1sizexy.X = 1565
+        form1sizexy.Y = 767
         Size = form1sizexy
 
 
@@ -497,8 +490,7 @@ Partial Public Class Form1
             pos1 = InStr(searchstr3, ",", CompareMethod.Text)
             searchstr3 = Replace(searchstr3, ",", ".")
             If pos1 > 0 Then
-                Dim result As DialogResult
-                result = FlexibleMessageBox.Show("Only 2 search data allowed. (Italy,1500) search for 'Italy' + 'Time'." & vbCrLf & vbCrLf & "Read: Click on "" H ""-elp.")
+                FlexibleMessageBox.Show("Only 2 search data allowed. (Italy,1500) search for 'Italy' + 'Time'." & vbCrLf & vbCrLf & "Read: Click on "" H ""-elp.")
 
                 MsgBox(searchstr2)
                 MsgBox(searchstr3)
@@ -590,8 +582,7 @@ Partial Public Class Form1
 444:
             Catch ex As Exception
                 ' Any exception during matching is reported as malformed search input.
-                Dim result As DialogResult
-                result = FlexibleMessageBox.Show("Only 1 or 2 search data allowed divided with a "" , "" comma. (Italy,1500) search for 'Italy' + 'Time'.", "Wrong Search Data.", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                FlexibleMessageBox.Show("Only 1 or 2 search data allowed divided with a "" , "" comma. (Italy,1500) search for 'Italy' + 'Time'.", "Wrong Search Data.", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try
             ' counter holds the hit count of this pass only.
             If stationfound Then
@@ -610,8 +601,7 @@ Partial Public Class Form1
             End If
 
         Else
-            Dim result4 As DialogResult
-            result4 = FlexibleMessageBox.Show("Search Data missing.")
+            FlexibleMessageBox.Show("Search Data missing.")
             Exit Sub
         End If
         Exit Sub

@@ -19,7 +19,6 @@ Partial Public Class Form1
         Dim TRX As String = ""
         Dim boolfrqfrom As Boolean = False
         Dim boolfrqto As Boolean = False
-        Dim CountLoading As Boolean = False
         Dim frqvalueto As Double
         Dim frqvaluefrom As Double
         Dim cnt As Integer
@@ -97,7 +96,6 @@ Partial Public Class Form1
                             ' The first 10 characters of an entry hold its frequency in kHz. Val
                             ' stops at the first character that cannot be part of a number.
                             frqvalueto = Val(Mid(TRX, 1, 10))
-                            Trim(frqvalueto)
 
                             ' Both bounds are inclusive, so a single-frequency search (from = to)
                             ' matches only entries at exactly that value.
@@ -133,7 +131,6 @@ Partial Public Class Form1
 
                         If XX > "" Then
                             frqvalueto = Val(Mid(TRX, 1, 10))
-                            Trim(frqvalueto)
 
                             If frqvalueto >= Val(frqfrom) And frqvalueto <= Val(frqto) Then
                                 ListBox2.Items.Add(TRX)
@@ -423,14 +420,14 @@ Partial Public Class Form1
 
                     'TCP IP NETWORK SERIAL DATA Available to send Frequencies via TCP 
 
-                    Dim discarya As String = ""
+                    Dim tcpcommand As String = ""
                     Dim strfrqcnt As String = ""
                     Dim ThreadSENDFreq As Thread
 
                     If tcprunning = True Then
 
                         strfrqcnt = frqtoicom.ToString()
-                        discarya = ""
+                        tcpcommand = ""
                         '' STRING TO SEND TO TCP
 
                         ListBox4SI = "00000000000"
@@ -439,7 +436,7 @@ Partial Public Class Form1
                         ' the Catch runs. The 1999999.99 kHz ceiling in the help text is
                         ' 1999999990 Hz, which is 10 digits.
                         ListBox4SI = Mid(ListBox4SI, 1, 11 - Len(strfrqcnt))
-                        discarya = RXFreqSet + ListBox4SI + strfrqcnt + ";"
+                        tcpcommand = RXFreqSet + ListBox4SI + strfrqcnt + ";"
 
                         ' An unknown mode leaves Module1's mode flag and mode value as they were.
                         If eladmodetosend > "" Then
@@ -447,7 +444,7 @@ Partial Public Class Form1
                             Module1.sendeladmode = eladmodetosend
                         End If
 
-                        txttcpSend.Text = discarya
+                        txttcpSend.Text = tcpcommand
 
                         ' Each selection starts a new thread. It is a foreground thread, so it
                         ' keeps the process alive until SendStart returns.
@@ -584,26 +581,26 @@ Partial Public Class Form1
 
                     'TCP IP NETWORK SERIAL DATA Available to send Frequencies via TCP 
 
-                    Dim discarya As String = ""
+                    Dim tcpcommand As String = ""
                     Dim strfrqcnt As String = ""
                     Dim ThreadSENDFreq As Thread
 
                     If tcprunning = True Then
 
                         strfrqcnt = frqtoicom.ToString()
-                        discarya = ""
+                        tcpcommand = ""
                         '' STRING TO SEND TO TCP
 
                         ListBox4SI = "00000000000"
                         ListBox4SI = Mid(ListBox4SI, 1, 11 - Len(strfrqcnt))
-                        discarya = RXFreqSet + ListBox4SI + strfrqcnt + ";"
+                        tcpcommand = RXFreqSet + ListBox4SI + strfrqcnt + ";"
 
                         If eladmodetosend > "" Then
                             Module1.eladmodetosend = True
                             Module1.sendeladmode = eladmodetosend
                         End If
 
-                        txttcpSend.Text = discarya
+                        txttcpSend.Text = tcpcommand
 
                         ThreadSENDFreq = New System.Threading.Thread(AddressOf SendStart)
                         ThreadSENDFreq.Start()
@@ -738,8 +735,6 @@ Partial Public Class Form1
         If eladsd2 And omnirigstatusOK = True Then
             'Set ICOM Radio via Omni-Rig into the ELAD RX
             Dim frqtoicom As Double = Val(txtSend.Text)
-
-            Dim eladmode As String = TextBox53.Text
 
             F9.SetFreq(frqtoicom)
 

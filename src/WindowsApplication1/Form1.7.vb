@@ -615,13 +615,13 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
     ''' one comma only when the text already ends with one.
     ''' </summary>
     Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles ComboBox3.SelectedIndexChanged
-        Dim CB1insert As String
-        CB1insert = Me.ComboBox3.Text
-        CB1insert = "<" & CB1insert & ">"
+        Dim modeinsert As String
+        modeinsert = Me.ComboBox3.Text
+        modeinsert = "<" & modeinsert & ">"
         If Trim(Me.TextBox11.Text) = "" Then
-            Me.TextBox11.Text = CB1insert & ","
+            Me.TextBox11.Text = modeinsert & ","
         Else
-            Me.TextBox11.Text = Me.TextBox11.Text.TrimEnd(","c) & "," & CB1insert
+            Me.TextBox11.Text = Me.TextBox11.Text.TrimEnd(","c) & "," & modeinsert
         End If
     End Sub
 

@@ -1,13 +1,8 @@
 Imports System.IO
-Imports WindowsApplication1.Form1
 
 Namespace WindowsApplication1
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
-
-#Region "Local Variables"
-    'Declare CommManager
-#End Region
 
     Friend WithEvents Button8 As System.Windows.Forms.Button
     Friend WithEvents Label50 As System.Windows.Forms.Label
@@ -58,10 +53,9 @@ Partial Public Class Form1
             Button8.Visible() = True
             ProgressBar1.Visible() = False
             form1sizexy = Me.Size
-            ' The strings are converted to Integer implicitly, and input mode always uses a 1565 x
-            ' 767 window.
-            form1sizexy.X = "1565"
-            form1sizexy.Y = "767"
+            ' Input mode always uses a 1565 x 767 window.
+            form1sizexy.X = 1565
+            form1sizexy.Y = 767
             Me.Size = form1sizexy
             SMeter.Visible() = False
             Label29.Visible() = False   '' S - Meter
@@ -213,10 +207,8 @@ Partial Public Class Form1
         ' Save listbox
 
         Dim temp As String = ""
-        Dim currentdirectory As String
         Dim filename As String
         Dim olddirectory As String
-        currentdirectory = CurDir()
         olddirectory = CurDir()
         ' An empty list leaves the file untouched.
         If ListBox1.Items.Count > 0 Then
@@ -242,13 +234,13 @@ Partial Public Class Form1
 
             ' Maximum equals the item count. Value takes the index, which stays below Maximum, and
             ' is set to the full count after the loop.
-            ProgressBar1.Maximum = CInt(ListBox1.Items.Count)
+            ProgressBar1.Maximum = ListBox1.Items.Count
             For y = 0 To ListBox1.Items.Count - 1
                 temp = ListBox1.Items.Item(y)
                 ' Blank entries are skipped, so a rewrite also drops empty lines.
                 If Trim(temp) > "" Then
                     PrintLine(1, temp)
-                    ProgressBar1.Value = CInt(y)
+                    ProgressBar1.Value = y
                 End If
             Next
             ProgressBar1.Value = ListBox1.Items.Count
@@ -278,7 +270,7 @@ Partial Public Class Form1
         Dim lenfreq As String
         Dim lenfrequency As Integer
         Dim numericfrequency As Boolean
-        Dim numerictimefrom As Boolean
+        Dim timeerror As Boolean
 
         Dim pntFrequency As Double
         Dim Msg As String
@@ -302,7 +294,7 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        numerictimefrom = False
+        timeerror = False
         pntFrequency = 0
         numericfrequency = False
         lenfreq = ""
@@ -422,8 +414,7 @@ Partial Public Class Form1
                 "Only 1 Trans-Mode like '<CW>, <CW Narrow>' is accepted in Field [ Transmission type ]." & vbCrLf
             Dim caption1 As String = "Reserved Char found in Field: " & Msg
             ' Displays the MessageBox.
-            Dim result1 As DialogResult
-            result1 = FlexibleMessageBox.Show(MessageBoxText1, caption1, _
+            FlexibleMessageBox.Show(MessageBoxText1, caption1, _
             buttons1, icon1)
             TextBox5.Focus()
             ListBox1.Visible = True
@@ -515,24 +506,24 @@ Partial Public Class Form1
                                 If Trim(TextBox12.Text) = "" Then
                                     TextBox12.Text = "2400"
                                 End If
-                                ' numerictimefrom set to True marks a time error. Either time
+                                ' timeerror set to True marks a time error. Either time
                                 ' shorter than 4 characters is rejected.
                                 If Len(TextBox7.Text) < 4 Or Len(TextBox12.Text) < 4 Then
-                                    numerictimefrom = True     ' time from
+                                    timeerror = True     ' time from
                                 Else
 
-                                    numerictimefrom = IsNumeric(Trim(TextBox7.Text))  ' time from
-                                    If numerictimefrom = True Then
-                                        numerictimefrom = False
+                                    timeerror = IsNumeric(Trim(TextBox7.Text))  ' time from
+                                    If timeerror = True Then
+                                        timeerror = False
                                     Else
-                                        numerictimefrom = True
+                                        timeerror = True
                                     End If
-                                    If numerictimefrom = False Then
-                                        numerictimefrom = IsNumeric(Trim(TextBox12.Text)) ' time to
-                                        If numerictimefrom = True Then
-                                            numerictimefrom = False
+                                    If timeerror = False Then
+                                        timeerror = IsNumeric(Trim(TextBox12.Text)) ' time to
+                                        If timeerror = True Then
+                                            timeerror = False
                                         Else
-                                            numerictimefrom = True
+                                            timeerror = True
                                         End If
                                     End If
                                 End If
@@ -566,12 +557,11 @@ Partial Public Class Form1
 
         Dim buttons2 As MessageBoxButtons = MessageBoxButtons.OK
         Dim icon2 As MessageBoxIcon = MessageBoxIcon.Asterisk
-        Dim result2 As DialogResult
         ' The built record is shown before the checks below, including when it will not be saved.
-        result2 = FlexibleMessageBox.Show(info, AppTitle, buttons2, icon2)
+        FlexibleMessageBox.Show(info, AppTitle, buttons2, icon2)
 
         ' A record is saved only with a valid frequency, no time error and a non-blank station.
-        If numericfrequency = True And numerictimefrom = False And boolstation Then
+        If numericfrequency = True And timeerror = False And boolstation Then
             fincsv = CurDir() : fincsv = fincsv & "\" & "Frequency.txt"
             ' If Frequency.txt is not in the current directory, nothing is written and no message
             ' appears, yet the input fields are still closed below.
@@ -594,8 +584,7 @@ Partial Public Class Form1
                 ListBox1.Items.Add(Replace(info, "_", ""))
                 Dim buttons5 As MessageBoxButtons = MessageBoxButtons.OK
                 Dim icon5 As MessageBoxIcon = MessageBoxIcon.Asterisk
-                Dim result5 As DialogResult
-                result5 = FlexibleMessageBox.Show("Data saved in File:" & vbCrLf & fincsv, AppTitle, buttons5, _
+                FlexibleMessageBox.Show("Data saved in File:" & vbCrLf & fincsv, AppTitle, buttons5, _
                 icon5)
             End If
             Button7.Tag = 0 : Button8.Visible() = False : ProgressBar1.Visible() = False : TextBox50.Visible() = False
@@ -668,19 +657,17 @@ Partial Public Class Form1
             End If
         Else
             ListBox1.Visible = False
-            If numerictimefrom = True Then
+            If timeerror = True Then
                 Dim buttons1x As MessageBoxButtons = MessageBoxButtons.OK
                 Dim icon1x As MessageBoxIcon = MessageBoxIcon.Exclamation
-                Dim result1x As DialogResult
-                result1x = FlexibleMessageBox.Show("Time (from - to) is wrong. Read/click on " & Chr(34) & " H " & Chr(34) & "." _
+                FlexibleMessageBox.Show("Time (from - to) is wrong. Read/click on " & Chr(34) & " H " & Chr(34) & "." _
         , AppTitle, buttons1x, icon1x)
             End If
 
             If numericfrequency = False Then
                 Dim buttons1a As MessageBoxButtons = MessageBoxButtons.OK
                 Dim icon1a As MessageBoxIcon = MessageBoxIcon.Exclamation
-                Dim result1a As DialogResult
-                result1a = FlexibleMessageBox.Show("Frequency Field is empty or wrong. Read/click on " & Chr(34) & " H " & Chr(34) & "." _
+                FlexibleMessageBox.Show("Frequency Field is empty or wrong. Read/click on " & Chr(34) & " H " & Chr(34) & "." _
         , AppTitle, buttons1a, icon1a)
             End If
 
@@ -730,8 +717,7 @@ Partial Public Class Form1
         Dim icon As MessageBoxIcon = MessageBoxIcon.Information
 
         ' Displays the MessageBox.
-        Dim result As DialogResult
-        result = FlexibleMessageBox.Show(MessageBoxText, caption, buttons, _
+        FlexibleMessageBox.Show(MessageBoxText, caption, buttons, _
         icon)
 
         Dim MessageBoxText1 As String = "This 2 Char are reserved Char for the Mode (AM, CW ...) only." & vbCrLf & vbCrLf & _
@@ -742,8 +728,7 @@ Partial Public Class Form1
         Dim icon1 As MessageBoxIcon = MessageBoxIcon.Information
 
         ' Displays the MessageBox.
-        Dim result1 As DialogResult
-        result1 = FlexibleMessageBox.Show(MessageBoxText1, caption1, buttons1, _
+        FlexibleMessageBox.Show(MessageBoxText1, caption1, buttons1, _
         icon1)
         MsgBox("You can use the " & Chr(34) & " TAB " & Chr(34) & " key > Fwd + Back. (TAB or Shift + Tab).")
 
