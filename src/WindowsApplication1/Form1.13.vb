@@ -75,8 +75,7 @@ Partial Public Class Form1
         Dim inpline As String = ""
         Dim newline As String = ""
         Dim itemcounter As Integer = 0
-        Dim filepath, dbfilepath As String
-        filepath = CurDir()
+        Dim dbfilepath As String
         dbfilepath = yourdbfilepath
 
         If Not StartLoad Then
@@ -258,8 +257,6 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         Dim strfilename As String = OpendBFile(CurDir() & "\" & "Work Folder")
-        Dim inpline As String = ""
-        Dim fileopened As Boolean = False
 
 
         If Not StartLoad Then
@@ -305,9 +302,7 @@ Partial Public Class Form1
         Dim reclen As Integer
 
         Dim newrecord As String
-        Dim fieldws As Boolean = False
         Dim fstart, fend As Integer
-        Dim hasillegalchar As Boolean = False
         Dim ss2 As String = ""
         Dim temps As String = ""
         fstart = 0
@@ -316,7 +311,6 @@ Partial Public Class Form1
 
         reclen = Len(record)
 
-        fieldws = True
 
         ' Indices 1 to 8 are used on all three field arrays, so each needs at least nine elements.
         For i As Integer = 1 To 8
@@ -448,9 +442,8 @@ Partial Public Class Form1
             Panel4.SendToBack()
             Panel4.Visible = False
             form1sizexy = MyBase.Size
-            ' String literals convert to Integer here, which compiles only with Option Strict off.
-            form1sizexy.X = "1565"
-            form1sizexy.Y = "767"
+            form1sizexy.X = 1565
+            form1sizexy.Y = 767
             MyBase.Size = form1sizexy
         End If
     End Sub
@@ -464,8 +457,8 @@ Partial Public Class Form1
             Exit Sub
         End If
         form1sizexy = MyBase.Size
-        form1sizexy.X = "1565"
-        form1sizexy.Y = "767"
+        form1sizexy.X = 1565
+        form1sizexy.Y = 767
         MyBase.Size = form1sizexy
         datapanel.Visible = False
         Panel3.Visible = True

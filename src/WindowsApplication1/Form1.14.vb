@@ -20,7 +20,6 @@ Partial Public Class Form1
         Dim Frequency As String = ""
         Dim textdot As String
         Dim p As Integer = 0
-        Dim mode As String = ""
         Dim result As DialogResult
         pass = False
         Dim textfreq As String = ""
@@ -33,7 +32,6 @@ Partial Public Class Form1
 
         If Trim(TextBox51.Text) <> "" And TextBox51.Text <> "-" And TextBox51.Text.Contains(".") Then
             Frequency = TextBox51.Text
-            mode = TextBox52.Text
         End If
 
         ' The default button is No, so pressing Enter does not save.
@@ -172,7 +170,6 @@ Partial Public Class Form1
         Dim Frequency As String = ""
         Dim textdot As String
         Dim p As Integer = 0
-        Dim mode As String = ""
         Dim result As DialogResult
         pass = False
         Dim textfreq As String = ""
@@ -185,7 +182,6 @@ Partial Public Class Form1
 
         If Trim(TextBox51.Text) <> "" And TextBox51.Text <> "-" And TextBox51.Text.Contains(".") Then
             Frequency = TextBox51.Text
-            mode = TextBox52.Text
         End If
 
         result = FlexibleMessageBox.Show("Save actual Radio Frequency.", "Copy Frequency + Mode into [ Saved Radio Stations ].", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
@@ -554,10 +550,10 @@ Partial Public Class Form1
             form1sizexy = Me.Size
             ' The minimum size is 568 x 466 while Panel9 is shown. A larger window keeps its size.
             If form1sizexy.X < 568 Then
-                form1sizexy.X = "568"
+                form1sizexy.X = 568
             End If
             If form1sizexy.Y < 466 Then
-                form1sizexy.Y = "466"
+                form1sizexy.Y = 466
             End If
             Me.Size = form1sizexy
             Panel9.Tag = 1
@@ -695,16 +691,16 @@ Partial Public Class Form1
 
             Dim Hz As String = newfreq
             Dim txtFreq As String = ""
-            Dim eventControl As String = "00000000000"
+            Dim zeros As String = "00000000000"
             ' Left-pads Hz with zeros to 11 digits, so "7100000" takes 4 zeros and gives
             ' "00007100000". More than 11 digits is more than the command holds.
             If Len(Hz) > 11 Then
                 txtMessage.Text = vbNewLine + "The frequency is too high: the command holds 11 digits of Hz."
                 Exit Sub
             End If
-            eventControl = Mid(eventControl, 1, 11 - Len(Hz))
+            zeros = Mid(zeros, 1, 11 - Len(Hz))
             ' The command is RXFreqSet, then the 11 digits, then a ";" terminator.
-            txtFreq = RXFreqSet + eventControl + Hz + ";"
+            txtFreq = RXFreqSet + zeros + Hz + ";"
 
             txttcpSend.Text = txtFreq
             sendlistfreqtotcp()

@@ -106,7 +106,7 @@ Partial Public Class Form1
         ' quick succession do not overwrite each other's reply. Another read is armed only after
         ' the next send completes.
         Dim state As New StateObject
-        myConnect.BeginReceive(state.buffer, 0, 65536, SocketFlags.None, callback, state)
+        myConnect.BeginReceive(state.buffer, 0, StateObject.BUFFER_SIZE, SocketFlags.None, callback, state)
     End Sub
 
     Private Sub ReceiveData(ByVal pIAsyncResult As IAsyncResult)
@@ -138,11 +138,11 @@ Partial Public Class Form1
                 Me.ReturnEladMode(strMessage)
                 geteladmode = False
             ElseIf strMessage = RXLock Then ' Lock RX
-                txtMessage.Text = "" & strMessage + " " + ComboBox9.Text + " is Locked"
+                txtMessage.Text = strMessage + " " + ComboBox9.Text + " is Locked"
             ElseIf strMessage = RXUnLock Then ' UnLock RX
-                txtMessage.Text = "" & strMessage + " " + ComboBox9.Text + " is Un-Locked"
+                txtMessage.Text = strMessage + " " + ComboBox9.Text + " is Un-Locked"
             Else
-                txtMessage.Text = "" & strMessage
+                txtMessage.Text = strMessage
             End If
 
             ' Step Hz return
@@ -155,9 +155,8 @@ Partial Public Class Form1
                 If rfstepsw2 < 1000 Then
                     Label201.Text = rfstepsw2.ToString + " Hz"
                 Else
-                    ' "f1" formatting and CDbl both use the current culture, so the divisor is
-                    ' 1000: 2500 shows as "2.5 KHz".
-                    Label201.Text = (rfstepsw2 / CDbl(1000.ToString("f1"))) & " KHz"
+                    ' 2500 shows as "2.5 KHz".
+                    Label201.Text = (rfstepsw2 / 1000) & " KHz"
                 End If
 
             End If
