@@ -1,7 +1,6 @@
 Imports System.IO
 Imports System.Math
 Imports System.ComponentModel
-Imports System.Threading.Thread
 Imports Microsoft.Win32
 
 Namespace WindowsApplication1

@@ -11,9 +11,6 @@ Namespace WindowsApplication1
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region " Private Variables "
-#End Region
-
 #Region " Controls "
     Friend WithEvents Label178 As System.Windows.Forms.Label
     Friend WithEvents Label177 As System.Windows.Forms.Label
@@ -29,7 +26,7 @@ Partial Public Class Form1
     Friend WithEvents Label159 As System.Windows.Forms.Label
 #End Region
 
-#Region " Eme_Antennadrehung "
+#Region " Connection Status "
     ''' <summary>
     ''' Maps the four link flags and the serial port comparison to a setup number from 0 to 13. The
     ''' branches are tested top to bottom and the first match wins, so their order is part of the
@@ -50,10 +47,10 @@ Partial Public Class Form1
         ElseIf RadioConnected = True And eladsd2 = True And omnirigstatusOK = False And tcprunning = False Then
             sts = 4
         ElseIf RadioConnected = True And eladsd2 = True And omnirigstatusOK = True And tcprunning = False Then
-            ' Only here are all four links up. It is also the only status that turns on Label172
-            ' when the panel opens.
             sts = 5
         ElseIf RadioConnected = True And eladsd2 = True And omnirigstatusOK = True And tcprunning = True Then
+            ' Only here are all four links up. It is also the only status that turns on Label172
+            ' when the panel opens.
             sts = 6
         ElseIf RadioConnected = True And eladsd2 = True And omnirigstatusOK = False And tcprunning = True Then
             sts = 7
@@ -93,7 +90,6 @@ Partial Public Class Form1
             thrSend.Start()
         End If
 
-        Dim Status As String = ""
         ' Stored in the connectionstatus field. The same number goes to three labels, so all three
         ' show the value from this click.
         connectionstatus = getConnectionStatus()
@@ -114,11 +110,10 @@ Partial Public Class Form1
             If Not Panel2.Visible And Not Panel11.Visible And Not Panel9.Visible And Not Panel10.Visible And Button7.Tag = 0 Then Me.Size = form1lastxy
         Else
             ' Enforces a minimum of 1187 by 674 and keeps any larger dimension. For example, 1000
-            ' x 800 becomes 1187 x 800, and 1300 x 500 becomes 1300 x 674. The string literals are
-            ' converted to numbers for the compare and the assignment.
+            ' x 800 becomes 1187 x 800, and 1300 x 500 becomes 1300 x 674.
             form1sizexy = Me.Size
-            If form1sizexy.X < "1187" Then form1sizexy.X = "1187"
-            If form1sizexy.Y < "674" Then form1sizexy.Y = "674"
+            If form1sizexy.X < 1187 Then form1sizexy.X = 1187
+            If form1sizexy.Y < 674 Then form1sizexy.Y = 674
             Me.Size = form1sizexy
 
             Panel10.Tag = 1
@@ -326,7 +321,6 @@ Partial Public Class Form1
             thrSend.Start()
         End If
 
-        Dim Status As String = ""
         connectionstatus = getConnectionStatus()
         Label159.Text = connectionstatus.ToString
         Label151.Text = connectionstatus.ToString
@@ -344,8 +338,8 @@ Partial Public Class Form1
         Else
             ' Same minimum of 1187 by 674. For example, 900 x 700 becomes 1187 x 700.
             form1sizexy = Me.Size
-            If form1sizexy.X < "1187" Then form1sizexy.X = "1187"
-            If form1sizexy.Y < "674" Then form1sizexy.Y = "674"
+            If form1sizexy.X < 1187 Then form1sizexy.X = 1187
+            If form1sizexy.Y < 674 Then form1sizexy.Y = 674
             Me.Size = form1sizexy
 
             Panel10.Tag = 1

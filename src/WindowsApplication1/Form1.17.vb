@@ -1,5 +1,4 @@
 Imports System.Runtime.InteropServices
-Imports System.Threading.Thread
 Imports System.Threading
 Imports System.IO.Ports
 Imports System
@@ -93,8 +92,8 @@ Partial Public Class Form1
             ' Grow the form to at least 568 x 466 so the panel fits, and keep any larger size. The
             ' Point holds width in X and height in Y. Example: 500 x 480 becomes 568 x 480.
             form1sizexy = Me.Size
-            If form1sizexy.X < 568 Then form1sizexy.X = "568" ' align if may smaller after while developing
-            If form1sizexy.Y < 466 Then form1sizexy.Y = "466"
+            If form1sizexy.X < 568 Then form1sizexy.X = 568 ' align if may smaller after while developing
+            If form1sizexy.Y < 466 Then form1sizexy.Y = 466
             Me.Size = form1sizexy
 
             Panel11.Visible = True
@@ -124,28 +123,28 @@ Partial Public Class Form1
         If scanrunning Then
             Exit Sub
         End If
-        FlexibleMessageBox.Show("Select the SW2 RX Receiver." + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "Open the TCP-View > [ T C P ]-Button. (TCP must be connected)" + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "You must use this View x selecting a RX2..4 receiver." + Chr(13) + Chr(10) _
-        + "Or" + Chr(13) + Chr(10) _
-        + """Lock To CF"" all RX2...4 or the RX you are using." + Chr(13) + Chr(10) _
-        + "The RX1 is intentionally not included with the RFR-selection." + Chr(13) + Chr(10) _
-        + "RFR is reading and sending the correct SW2-data only with this selection!" + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "Example: Connection Status 10 (4). Com-Serialport (RS-232)/TCP. (not Virtual port)" + Chr(13) + Chr(10) _
-        + "SW2 RX2 > Virtual Audio Cable 1" + Chr(13) + Chr(10) _
-        + "SW2 RX3 > Virtual Audio Cable 2" + Chr(13) + Chr(10) _
-        + "SW2 RX2 connected to Virtualport 10.  (x CWSkimmer)" + Chr(13) + Chr(10) _
-        + "SW2 RX3 connected to Virtualport 12.  (x fldigi)" + Chr(13) + Chr(10) _
-        + "fldigi connected to Virtualport 13." + Chr(13) + Chr(10) _
-        + "CWSkimmer connected to Omnirig 'Rig1' via VirtualPort 11" + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "When you Lock all SW2-RX you could interconnect Freq + Audio:" + Chr(13) + Chr(10) _
-        + "Icom, SW2/RX..., CWSkimmer, Fldigi. Each one is receiving and sending." + Chr(13) + Chr(10) _
-        + "Using the [EXIT]-Button the selected / confirmed RX is Locked." + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
+        FlexibleMessageBox.Show("Select the SW2 RX Receiver." + vbCrLf _
+        + vbCrLf _
+        + "Open the TCP-View > [ T C P ]-Button. (TCP must be connected)" + vbCrLf _
+        + vbCrLf _
+        + "You must use this View x selecting a RX2..4 receiver." + vbCrLf _
+        + "Or" + vbCrLf _
+        + """Lock To CF"" all RX2...4 or the RX you are using." + vbCrLf _
+        + "The RX1 is intentionally not included with the RFR-selection." + vbCrLf _
+        + "RFR is reading and sending the correct SW2-data only with this selection!" + vbCrLf _
+        + vbCrLf _
+        + "Example: Connection Status 10 (4). Com-Serialport (RS-232)/TCP. (not Virtual port)" + vbCrLf _
+        + "SW2 RX2 > Virtual Audio Cable 1" + vbCrLf _
+        + "SW2 RX3 > Virtual Audio Cable 2" + vbCrLf _
+        + "SW2 RX2 connected to Virtualport 10.  (x CWSkimmer)" + vbCrLf _
+        + "SW2 RX3 connected to Virtualport 12.  (x fldigi)" + vbCrLf _
+        + "fldigi connected to Virtualport 13." + vbCrLf _
+        + "CWSkimmer connected to Omnirig 'Rig1' via VirtualPort 11" + vbCrLf _
+        + vbCrLf _
+        + "When you Lock all SW2-RX you could interconnect Freq + Audio:" + vbCrLf _
+        + "Icom, SW2/RX..., CWSkimmer, Fldigi. Each one is receiving and sending." + vbCrLf _
+        + "Using the [EXIT]-Button the selected / confirmed RX is Locked." + vbCrLf _
+        + vbCrLf _
         + "Remember: fldigi would also connect with VirtualPort 11 if fldigi is not connecting with Port 13!")
     End Sub
 
@@ -299,47 +298,47 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Label183_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label183.Click
         Label199.Text = "4"
-        TextBox58.Text = "You are connecting ""COM"" to the Icom Radio." + Chr(13) + Chr(10) _
-        + "RFR is reading Icom Radio Frequency / Mode / S-Meter" + Chr(13) + Chr(10) _
-        + "RFR is sending dBase-Frequencies + Mode to the Icom Radio." + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "You are connecting RFR with (TCP) to the Elad SW2/DUO." + Chr(13) + Chr(10) _
-        + "RFR > dBase > SW2/DUO (RX). RFR > IC Freq/Mode to SW2 RX." + Chr(13) + Chr(10) _
-        + "This is one of the prefered configurations." + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "Use the [< Icom]-Button and receive the SW2 Frequency." + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "When you Lock all SW2-RX you could interconnect Freq + Audio:" + Chr(13) + Chr(10) _
+        TextBox58.Text = "You are connecting ""COM"" to the Icom Radio." + vbCrLf _
+        + "RFR is reading Icom Radio Frequency / Mode / S-Meter" + vbCrLf _
+        + "RFR is sending dBase-Frequencies + Mode to the Icom Radio." + vbCrLf _
+        + vbCrLf _
+        + "You are connecting RFR with (TCP) to the Elad SW2/DUO." + vbCrLf _
+        + "RFR > dBase > SW2/DUO (RX). RFR > IC Freq/Mode to SW2 RX." + vbCrLf _
+        + "This is one of the prefered configurations." + vbCrLf _
+        + vbCrLf _
+        + "Use the [< Icom]-Button and receive the SW2 Frequency." + vbCrLf _
+        + vbCrLf _
+        + "When you Lock all SW2-RX you could interconnect Freq + Audio:" + vbCrLf _
         + "Icom, SW2, CWSkimmer, Fldigi. All are receiving + sending."
     End Sub
     Private Sub Label184_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label184.Click
         Label199.Text = "5"
-        TextBox58.Text = "You are connecting ""OmniRig"" to the Icom Radio." + Chr(13) + Chr(10) _
-        + "RFR is reading Icom Radio Frequency + Mode." + Chr(13) + Chr(10) _
-        + "RFR is sending dBase-Frequencies + Mode to the Icom Radio." + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "You are connecting RFR with (TCP) to the SW2/DUO." + Chr(13) + Chr(10) _
-        + "RFR is sending dBase-Frequencies + Mode to the SW2." + Chr(13) + Chr(10) _
-        + "You can use the [ > SW2 ]-Button and: " + Chr(13) + Chr(10) _
-        + "    send the Fine_Tuned Icom Frequency in automatic to SW2." + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "Note: the SW2 Freq is faster > Icom then Icom > SW2." + Chr(13) + Chr(10) _
-        + "Use the Icom Tuning-Knob not fast + not to slow." + Chr(13) + Chr(10) _
+        TextBox58.Text = "You are connecting ""OmniRig"" to the Icom Radio." + vbCrLf _
+        + "RFR is reading Icom Radio Frequency + Mode." + vbCrLf _
+        + "RFR is sending dBase-Frequencies + Mode to the Icom Radio." + vbCrLf _
+        + vbCrLf _
+        + "You are connecting RFR with (TCP) to the SW2/DUO." + vbCrLf _
+        + "RFR is sending dBase-Frequencies + Mode to the SW2." + vbCrLf _
+        + "You can use the [ > SW2 ]-Button and: " + vbCrLf _
+        + "    send the Fine_Tuned Icom Frequency in automatic to SW2." + vbCrLf _
+        + vbCrLf _
+        + "Note: the SW2 Freq is faster > Icom then Icom > SW2." + vbCrLf _
+        + "Use the Icom Tuning-Knob not fast + not to slow." + vbCrLf _
         + "SW2 Frequency > Icom: Mouse-Move the SW2 KHZ-Freq-Band."
     End Sub
     Private Sub Label185_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label185.Click
         Label199.Text = "6"
-        TextBox58.Text = "You are connecting ""Virtual Port"" to the SW2/DUO." + Chr(13) + Chr(10) _
-        + "    1.) open the VP, 2.) click on [ELAD SW2/DUO]-Button." + Chr(13) + Chr(10) _
-        + "You are connecting ""OmniRig"" to the Icom Radio." + Chr(13) + Chr(10) _
-        + "You are connecting RFR + ""TCP"" to the SW2/DUO." + Chr(13) + Chr(10) _
-        + "RFR-dB_Freq + Mode is sent to SW2 + Icom Radio." + Chr(13) + Chr(10) _
-        + "RFR is reading SW2 Freq/Mode/S-Meter + the Icom Freq." + Chr(13) + Chr(10) _
-        + "Icom-Radio is receiving any SW2 Freq-Change." + Chr(13) + Chr(10) _
-        + "  Just move the SW2 Freq-Bar(unlocked) or the KHZ-Band-Scale." + Chr(13) + Chr(10) _
-        + "  or Click on a Waterfall Frequency." + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "Any Fine-Tuned Icom-Freq can be sent to SW2 using:" + Chr(13) + Chr(10) _
+        TextBox58.Text = "You are connecting ""Virtual Port"" to the SW2/DUO." + vbCrLf _
+        + "    1.) open the VP, 2.) click on [ELAD SW2/DUO]-Button." + vbCrLf _
+        + "You are connecting ""OmniRig"" to the Icom Radio." + vbCrLf _
+        + "You are connecting RFR + ""TCP"" to the SW2/DUO." + vbCrLf _
+        + "RFR-dB_Freq + Mode is sent to SW2 + Icom Radio." + vbCrLf _
+        + "RFR is reading SW2 Freq/Mode/S-Meter + the Icom Freq." + vbCrLf _
+        + "Icom-Radio is receiving any SW2 Freq-Change." + vbCrLf _
+        + "  Just move the SW2 Freq-Bar(unlocked) or the KHZ-Band-Scale." + vbCrLf _
+        + "  or Click on a Waterfall Frequency." + vbCrLf _
+        + vbCrLf _
+        + "Any Fine-Tuned Icom-Freq can be sent to SW2 using:" + vbCrLf _
         + "   the TCP [Send]-Button or [> SW2]-Button."
     End Sub
     ''' <summary>
@@ -348,53 +347,52 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Label188_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label188.Click
         Label199.Text = "7"
-        TextBox58.Text = "VP + TCP or OmniRig or both. See also Item N° 6." + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "When you select a ""VP"" connecting to the ..." + Chr(13) + Chr(10) _
-        + "  SW2/DUO the [ELAD SW2 / DUO]-Button must be selected." + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "Omnirig can be selected and..." + Chr(13) + Chr(10) _
-        + "  RFR is reading both, the IC and SW2-Frequency/Mode/S-Meter." + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "With TCP + OmniRig activated:" + Chr(13) + Chr(10) _
-        + "  Send IC-Frequency to the SW2." + Chr(13) + Chr(10) _
-        + "With TCP only activated:" + Chr(13) + Chr(10) _
+        TextBox58.Text = "VP + TCP or OmniRig or both. See also Item N° 6." + vbCrLf _
+        + vbCrLf _
+        + "When you select a ""VP"" connecting to the ..." + vbCrLf _
+        + "  SW2/DUO the [ELAD SW2 / DUO]-Button must be selected." + vbCrLf _
+        + vbCrLf _
+        + "Omnirig can be selected and..." + vbCrLf _
+        + "  RFR is reading both, the IC and SW2-Frequency/Mode/S-Meter." + vbCrLf _
+        + vbCrLf _
+        + "With TCP + OmniRig activated:" + vbCrLf _
+        + "  Send IC-Frequency to the SW2." + vbCrLf _
+        + "With TCP only activated:" + vbCrLf _
         + "  Send RFR-dB-Frequencies to the SW2 RX."
     End Sub
     Private Sub Label186_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label186.Click
         Label199.Text = "8"
-        TextBox58.Text = "This is the tipical SW2/DUO OmniRig Connection." + Chr(13) + Chr(10) _
-        + "We connect the SW2 + Icom Radio + RFR. (Frequency + Mode)" + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "SW2 Setting: [Remote Ctrl]" + Chr(13) + Chr(10) _
-        + "   1) UN-Check the SW2[ ]-TCP connection." + Chr(13) + Chr(10) _
-        + "   2) Check [x] Enable Omnirig Control." + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "RFR is reading SW2 + Icom Frequency + Mode." + Chr(13) + Chr(10) _
-        + "RFR is sending dBase-Freq + Mode to SW2 + Icom." + Chr(13) + Chr(10) _
-        + "RFR is sending Icom Freq/Mode to SW2 and ..." + Chr(13) + Chr(10) _
-        + "   SW2 Frequency + Mode to Icom Radio." + Chr(13) + Chr(10) _
+        TextBox58.Text = "This is the tipical SW2/DUO OmniRig Connection." + vbCrLf _
+        + "We connect the SW2 + Icom Radio + RFR. (Frequency + Mode)" + vbCrLf _
+        + vbCrLf _
+        + "SW2 Setting: [Remote Ctrl]" + vbCrLf _
+        + "   1) UN-Check the SW2[ ]-TCP connection." + vbCrLf _
+        + "   2) Check [x] Enable Omnirig Control." + vbCrLf _
+        + vbCrLf _
+        + "RFR is reading SW2 + Icom Frequency + Mode." + vbCrLf _
+        + "RFR is sending dBase-Freq + Mode to SW2 + Icom." + vbCrLf _
+        + "RFR is sending Icom Freq/Mode to SW2 and ..." + vbCrLf _
+        + "   SW2 Frequency + Mode to Icom Radio." + vbCrLf _
         + "This configuration might use the SW2 RX1 (locked)."
     End Sub
 
     Private Sub Label187_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label187.Click
         Label199.Text = "9"
-        TextBox58.Text = "When TCP is selected do not close the SW2 Software first." + Chr(13) + Chr(10) _
-        + "Not reading SW2-Freq/Icom close + reopen the Icom Radio." + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "If RFR-OmniRig is not connecting try:" + Chr(13) + Chr(10) _
-        + "   Close and Re-Open Icom Radio before selecting Omni." + Chr(13) + Chr(10) _
-        + "   If negative close RFR and Re-open RFR." + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "When you change ComPort/USB don't forget to adjust..." + Chr(13) + Chr(10) _
-        + "the OmniRig ComPort. Close and Re-Open the Computer." + Chr(13) + Chr(10) _
-        + Chr(13) + Chr(10) _
-        + "Always open 1.) Virtual Ports then 2.) RadioFrequency." + Chr(13) + Chr(10) _
+        TextBox58.Text = "When TCP is selected do not close the SW2 Software first." + vbCrLf _
+        + "Not reading SW2-Freq/Icom close + reopen the Icom Radio." + vbCrLf _
+        + vbCrLf _
+        + "If RFR-OmniRig is not connecting try:" + vbCrLf _
+        + "   Close and Re-Open Icom Radio before selecting Omni." + vbCrLf _
+        + "   If negative close RFR and Re-open RFR." + vbCrLf _
+        + vbCrLf _
+        + "When you change ComPort/USB don't forget to adjust..." + vbCrLf _
+        + "the OmniRig ComPort. Close and Re-Open the Computer." + vbCrLf _
+        + vbCrLf _
+        + "Always open 1.) Virtual Ports then 2.) RadioFrequency." + vbCrLf _
         + "Open RFR + SW2/DUO with Administrator privileges!"
     End Sub
 #End Region
 
-#Region "   "
     ''' <summary>
     ''' Clearing first means the combo holds only what SetPortNameValues adds.
     ''' </summary>
@@ -402,7 +400,6 @@ Partial Public Class Form1
         cboPort.Items.Clear()
         comm.SetPortNameValues(cboPort)
     End Sub
-#End Region
 
 End Class
 End Namespace

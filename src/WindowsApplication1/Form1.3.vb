@@ -418,10 +418,10 @@ Partial Public Class Form1
             ' refused. The port is closed and Button31 stays off.
             If comm.comPort.IsOpen = True And cboPort.Text = serialportconnected Then
                 FlexibleMessageBox.Show("With a Virtual Port selected the [ELAD SW2 / DUO]-Button must be connected. The TCP connection must be active !" & vbNewLine & vbNewLine _
-                                        & "With the SerialPort (RS-232) " & Chr(34) & "COM3..." & Chr(34) & " selected the [ELAD SW2 / DUO]-Button is not connected !" & vbNewLine & vbNewLine _
+                                        & "With the SerialPort (RS-232) " & ControlChars.Quote & "COM3..." & ControlChars.Quote & " selected the [ELAD SW2 / DUO]-Button is not connected !" & vbNewLine & vbNewLine _
                                         & "With the OMNI-Rig selected the [ELAD SW2 / DUO] can be connected or not. (only Virtual Ports) - Icom Radio is connected." & vbNewLine & vbNewLine _
-                                        & "With " & Chr(34) & " TCP " & Chr(34) & " connected you send List1..3 Frequencies or single Freq (TCP-View) to the SW2/DUO Receiver." & vbNewLine & vbNewLine _
-                                        & "If the Port:  " & serialportconnected & "  is not the one connecting to your Icom Radio then Click on the " & Chr(34) & " [ S-Port ]-Button " & Chr(34) & " and change the COM-Port.")
+                                        & "With " & ControlChars.Quote & " TCP " & ControlChars.Quote & " connected you send List1..3 Frequencies or single Freq (TCP-View) to the SW2/DUO Receiver." & vbNewLine & vbNewLine _
+                                        & "If the Port:  " & serialportconnected & "  is not the one connecting to your Icom Radio then Click on the " & ControlChars.Quote & " [ S-Port ]-Button " & ControlChars.Quote & " and change the COM-Port.")
 
                 ClosePort()
                 connectionstatus = getConnectionStatus()

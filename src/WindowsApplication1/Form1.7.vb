@@ -43,9 +43,9 @@ Partial Public Class Form1
 
         If Not comport Then
             FlexibleMessageBox.Show("With a Virtual Port selected the " & "[ELAD SW2 / DUO]-Button must be connected." & vbNewLine _
-& vbNewLine & "With SerialPort (RS-232) " & Chr(34) & "COM3..." & Chr(34) & " selected the " & "[ELAD SW2 / DUO]-Button is not connected !" & _
+& vbNewLine & "With SerialPort (RS-232) " & ControlChars.Quote & "COM3..." & ControlChars.Quote & " selected the " & "[ELAD SW2 / DUO]-Button is not connected !" & _
 vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be selected or not. The Icom Radio is connected." & vbNewLine _
-& vbNewLine & "With " & Chr(34) & " TCP " & Chr(34) & " connected you send List1..3 Frequencies or single Freq (TCP-View) to the " & "SW2/DUO Receiver (RX2..4)." & vbNewLine & vbNewLine & "If the Port:  " & serialportconnected & "  is not the one connecting to your Icom Radio then Click on the " & Chr(34) & " [ S-Port ]-Button " & Chr(34) & " and change Port.")
+& vbNewLine & "With " & ControlChars.Quote & " TCP " & ControlChars.Quote & " connected you send List1..3 Frequencies or single Freq (TCP-View) to the " & "SW2/DUO Receiver (RX2..4)." & vbNewLine & vbNewLine & "If the Port:  " & serialportconnected & "  is not the one connecting to your Icom Radio then Click on the " & ControlChars.Quote & " [ S-Port ]-Button " & ControlChars.Quote & " and change Port.")
             ClosePort()
             CloseEladConnection()
             Exit Sub
@@ -222,9 +222,9 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
 
         If Not comport Then
             FlexibleMessageBox.Show("With a Virtual Port selected the " & "[ELAD SW2 / DUO]-Button must be connected." & vbNewLine _
-& vbNewLine & "With SerialPort (RS-232) " & Chr(34) & "COM3..." & Chr(34) & " selected the " & "[ELAD SW2 / DUO]-Button is not connected !" & _
+& vbNewLine & "With SerialPort (RS-232) " & ControlChars.Quote & "COM3..." & ControlChars.Quote & " selected the " & "[ELAD SW2 / DUO]-Button is not connected !" & _
 vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be selected or not. The Icom Radio is connected." & vbNewLine _
-& vbNewLine & "With " & Chr(34) & " TCP " & Chr(34) & " connected you send List1..3 Frequencies or single Freq (TCP-View) to the " & "SW2/DUO Receiver (RX2..4)." & vbNewLine & vbNewLine & "If the Port:  " & serialportconnected & "  is not the one connecting to your Icom Radio then Click on the " & Chr(34) & " [ S-Port ]-Button " & Chr(34) & " and change Port.")
+& vbNewLine & "With " & ControlChars.Quote & " TCP " & ControlChars.Quote & " connected you send List1..3 Frequencies or single Freq (TCP-View) to the " & "SW2/DUO Receiver (RX2..4)." & vbNewLine & vbNewLine & "If the Port:  " & serialportconnected & "  is not the one connecting to your Icom Radio then Click on the " & ControlChars.Quote & " [ S-Port ]-Button " & ControlChars.Quote & " and change Port.")
             ClosePort()
             CloseEladConnection()
             Exit Sub
@@ -343,9 +343,9 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
 
         If Not comport Then
             FlexibleMessageBox.Show("With a Virtual Port selected the " & "[ELAD SW2 / DUO]-Button must be connected." & vbNewLine _
-& vbNewLine & "With SerialPort (RS-232) " & Chr(34) & "COM3..." & Chr(34) & " selected the " & "[ELAD SW2 / DUO]-Button is not connected !" & _
+& vbNewLine & "With SerialPort (RS-232) " & ControlChars.Quote & "COM3..." & ControlChars.Quote & " selected the " & "[ELAD SW2 / DUO]-Button is not connected !" & _
 vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be selected or not. The Icom Radio is connected." & vbNewLine _
-& vbNewLine & "With " & Chr(34) & " TCP " & Chr(34) & " connected you send List1..3 Frequencies or single Freq (TCP-View) to the " & "SW2/DUO Receiver (RX2..4)." & vbNewLine & vbNewLine & "If the Port:  " & serialportconnected & "  is not the one connecting to your Icom Radio then Click on the " & Chr(34) & " [ S-Port ]-Button " & Chr(34) & " and change Port.")
+& vbNewLine & "With " & ControlChars.Quote & " TCP " & ControlChars.Quote & " connected you send List1..3 Frequencies or single Freq (TCP-View) to the " & "SW2/DUO Receiver (RX2..4)." & vbNewLine & vbNewLine & "If the Port:  " & serialportconnected & "  is not the one connecting to your Icom Radio then Click on the " & ControlChars.Quote & " [ S-Port ]-Button " & ControlChars.Quote & " and change Port.")
             ClosePort()
             CloseEladConnection()
             Exit Sub
@@ -463,9 +463,9 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
 
         If Not comport Then
             FlexibleMessageBox.Show("With a Virtual Port selected the " & "[ELAD SW2 / DUO]-Button must be connected." & vbNewLine _
-& vbNewLine & "With SerialPort (RS-232) " & Chr(34) & "COM3..." & Chr(34) & " selected the " & "[ELAD SW2 / DUO]-Button is not connected !" & _
+& vbNewLine & "With SerialPort (RS-232) " & ControlChars.Quote & "COM3..." & ControlChars.Quote & " selected the " & "[ELAD SW2 / DUO]-Button is not connected !" & _
 vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be selected or not. The Icom Radio is connected." & vbNewLine _
-& vbNewLine & "With " & Chr(34) & " TCP " & Chr(34) & " connected you send List1..3 Frequencies or single Freq (TCP-View) to the " & "SW2/DUO Receiver (RX2..4)." & vbNewLine & vbNewLine & "If the Port:  " & serialportconnected & "  is not the one connecting to your Icom Radio then Click on the " & Chr(34) & " [ S-Port ]-Button " & Chr(34) & " and change Port.")
+& vbNewLine & "With " & ControlChars.Quote & " TCP " & ControlChars.Quote & " connected you send List1..3 Frequencies or single Freq (TCP-View) to the " & "SW2/DUO Receiver (RX2..4)." & vbNewLine & vbNewLine & "If the Port:  " & serialportconnected & "  is not the one connecting to your Icom Radio then Click on the " & ControlChars.Quote & " [ S-Port ]-Button " & ControlChars.Quote & " and change Port.")
             ClosePort()
             CloseEladConnection()
             Exit Sub
@@ -550,9 +550,9 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
     Private Sub Label16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label16.Click
         FlexibleMessageBox.Show("< List 3 > " & vbNewLine & "Button [ Saved Radio Stations ]" & vbNewLine & _
                                 "          L-MouseClick open Memory-List <List 3>" & vbNewLine & "          " & _
-                                "R-MouseClick > " & Chr(34) & "Delete saved Stations in Memory" & Chr(34) & "." & vbNewLine & vbNewLine & "- When the Program is closing all saved " & _
-                                "Stations are saved in File " & Chr(34) & "SavedRec.txt" & Chr(34) & "." & vbNewLine & _
-                                "- On program start the " & Chr(34) & "SavedRec.txt" & Chr(34) & " data is copied into the " & _
+                                "R-MouseClick > " & ControlChars.Quote & "Delete saved Stations in Memory" & ControlChars.Quote & "." & vbNewLine & vbNewLine & "- When the Program is closing all saved " & _
+                                "Stations are saved in File " & ControlChars.Quote & "SavedRec.txt" & ControlChars.Quote & "." & vbNewLine & _
+                                "- On program start the " & ControlChars.Quote & "SavedRec.txt" & ControlChars.Quote & " data is copied into the " & _
                                 "[Saved Radio Stations]." & vbNewLine & vbNewLine & "The [Saved Radio Stations] <List 3> List can be closed with" & _
                                 " a R-Click on the List.")
         FlexibleMessageBox.Show("< List 1 > " & vbNewLine & "L-Click on the dB-List. Save Radio Station to Memory. " & _
@@ -570,8 +570,8 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
         Dim mymessage As String
         Dim myTitle As String
         Dim MB As System.Windows.Forms.DialogResult
-        mymessage = "Delete all saved stations - File " & Chr(34) & "SavedRec.txt" & Chr(34) & " ?" & vbNewLine & _
-                    vbNewLine & "Read the Help " & Chr(34) & " H " & Chr(34) & "."
+        mymessage = "Delete all saved stations - File " & ControlChars.Quote & "SavedRec.txt" & ControlChars.Quote & " ?" & vbNewLine & _
+                    vbNewLine & "Read the Help " & ControlChars.Quote & " H " & ControlChars.Quote & "."
         myTitle = "Delete all Saved Radio Stations ?"
         MB = FlexibleMessageBox.Show(mymessage, myTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
         If MB = DialogResult.Yes Then
@@ -588,13 +588,13 @@ vbNewLine & vbNewLine & "With OMNI-Rig selected the " & "[ELAD SW2 / DUO] can be
     End Sub
 
     Private Sub Label18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label18.Click
-        FlexibleMessageBox.Show("Delete the Memory File " & Chr(34) & "SavedRec.txt" & Chr(34) & " (previous saved stations)." & _
-                                 vbNewLine & vbNewLine & "When the Program is closing all saved Stations are saved in " & Chr(34) & "SavedRec.txt" & _
-                                  Chr(34) & " File." & vbNewLine & "On program start the " & Chr(34) & "SavedRec.txt" & Chr(34) & " File data is copied into the [Saved Radio Stations].")
+        FlexibleMessageBox.Show("Delete the Memory File " & ControlChars.Quote & "SavedRec.txt" & ControlChars.Quote & " (previous saved stations)." & _
+                                 vbNewLine & vbNewLine & "When the Program is closing all saved Stations are saved in " & ControlChars.Quote & "SavedRec.txt" & _
+                                  ControlChars.Quote & " File." & vbNewLine & "On program start the " & ControlChars.Quote & "SavedRec.txt" & ControlChars.Quote & " File data is copied into the [Saved Radio Stations].")
     End Sub
 
     Private Sub Label59_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label59.Click
-        FlexibleMessageBox.Show("Delete selected Item from the Frequency List Nr. [ 1 ]." & vbNewLine & vbNewLine & "When the Program is closing you can save/rewrite the current Frequencies in your " & Chr(34) & "Frequency.txt" & Chr(34) & " File.")
+        FlexibleMessageBox.Show("Delete selected Item from the Frequency List Nr. [ 1 ]." & vbNewLine & vbNewLine & "When the Program is closing you can save/rewrite the current Frequencies in your " & ControlChars.Quote & "Frequency.txt" & ControlChars.Quote & " File.")
 
     End Sub
 

@@ -281,7 +281,7 @@ Partial Public Class Form1
         Dim boolstation As Boolean
 
         Dim MessageBoxText As String = "Save Radio Station ?"
-        Dim caption As String = "Save/Append Station in dB-File " & Chr(34) & "Frequency.txt" & Chr(34) & "."
+        Dim caption As String = "Save/Append Station in dB-File " & ControlChars.Quote & "Frequency.txt" & ControlChars.Quote & "."
         Dim buttons As MessageBoxButtons = MessageBoxButtons.YesNo
         Dim icon As MessageBoxIcon = MessageBoxIcon.Question
 
@@ -409,8 +409,8 @@ Partial Public Class Form1
         If Not incCnt Or bl_StringFound = False Then
 
             ListBox1.Visible = False
-            Dim MessageBoxText1 As String = "There is a reserved Char " & Chr(34) & " < " & Chr(34) & _
-                 " or " & Chr(34) & " > " & Chr(34) & " in the Fields." & vbCrLf & vbCrLf & _
+            Dim MessageBoxText1 As String = "There is a reserved Char " & ControlChars.Quote & " < " & ControlChars.Quote & _
+                 " or " & ControlChars.Quote & " > " & ControlChars.Quote & " in the Fields." & vbCrLf & vbCrLf & _
                 "Only 1 Trans-Mode like '<CW>, <CW Narrow>' is accepted in Field [ Transmission type ]." & vbCrLf
             Dim caption1 As String = "Reserved Char found in Field: " & Msg
             ' Displays the MessageBox.
@@ -660,14 +660,14 @@ Partial Public Class Form1
             If timeerror = True Then
                 Dim buttons1x As MessageBoxButtons = MessageBoxButtons.OK
                 Dim icon1x As MessageBoxIcon = MessageBoxIcon.Exclamation
-                FlexibleMessageBox.Show("Time (from - to) is wrong. Read/click on " & Chr(34) & " H " & Chr(34) & "." _
+                FlexibleMessageBox.Show("Time (from - to) is wrong. Read/click on " & ControlChars.Quote & " H " & ControlChars.Quote & "." _
         , AppTitle, buttons1x, icon1x)
             End If
 
             If numericfrequency = False Then
                 Dim buttons1a As MessageBoxButtons = MessageBoxButtons.OK
                 Dim icon1a As MessageBoxIcon = MessageBoxIcon.Exclamation
-                FlexibleMessageBox.Show("Frequency Field is empty or wrong. Read/click on " & Chr(34) & " H " & Chr(34) & "." _
+                FlexibleMessageBox.Show("Frequency Field is empty or wrong. Read/click on " & ControlChars.Quote & " H " & ControlChars.Quote & "." _
         , AppTitle, buttons1a, icon1a)
             End If
 
@@ -694,7 +694,7 @@ Partial Public Class Form1
             "The time is set to [0000] [2400] (Default) without any Input in this Fields." & vbCrLf & vbCrLf & _
             "On opening the actual Frequency is copied into the Frequency Field. (not when modify is selected)"
         MessageBoxText = MessageBoxText & vbCrLf & vbCrLf
-        MessageBoxText = MessageBoxText & "With a " & Chr(34) & "Trans-Mode" & Chr(34) & " (CW, AM ...) selected:" & vbCrLf
+        MessageBoxText = MessageBoxText & "With a " & ControlChars.Quote & "Trans-Mode" & ControlChars.Quote & " (CW, AM ...) selected:" & vbCrLf
         MessageBoxText = MessageBoxText & "     Frequency and Mode is sent to the ICOM." & vbCrLf
         MessageBoxText = MessageBoxText & vbCrLf & _
             "     For frequencies with Decimals: Only 2 decimals are accepted." & vbCrLf
@@ -703,7 +703,7 @@ Partial Public Class Form1
 
         MessageBoxText = MessageBoxText & vbCrLf & vbCrLf & "The dBase Fields are 8 Fields."
         MessageBoxText = MessageBoxText & vbCrLf & vbCrLf & "You can add any frequency upto 1999999.99 KHz for your own reference." & vbCrLf & _
-        "     This frequencies are " & Chr(34) & "Appended" & Chr(34) & " to the " & Chr(34) & "Frequency.txt" & Chr(34) & " File."
+        "     This frequencies are " & ControlChars.Quote & "Appended" & ControlChars.Quote & " to the " & ControlChars.Quote & "Frequency.txt" & ControlChars.Quote & " File."
 
         MessageBoxText = MessageBoxText & vbCrLf & vbCrLf & vbCrLf & "You can modify any Record in the Main-List No [1]." & vbCrLf & _
         "        Click on [ Input ]. Open the Input Fields." & vbCrLf & _
@@ -723,14 +723,14 @@ Partial Public Class Form1
         Dim MessageBoxText1 As String = "This 2 Char are reserved Char for the Mode (AM, CW ...) only." & vbCrLf & vbCrLf & _
         "The Mode is selected only here: INPUT > [ Trans-Mode ] only. Single or after a [Transmission type]" & vbCrLf
 
-        Dim caption1 As String = "Reserved Characters: " & Chr(34) & " < " & Chr(34) & " + " & Chr(34) & " > " & Chr(34)
+        Dim caption1 As String = "Reserved Characters: " & ControlChars.Quote & " < " & ControlChars.Quote & " + " & ControlChars.Quote & " > " & ControlChars.Quote
         Dim buttons1 As MessageBoxButtons = MessageBoxButtons.OK
         Dim icon1 As MessageBoxIcon = MessageBoxIcon.Information
 
         ' Displays the MessageBox.
         FlexibleMessageBox.Show(MessageBoxText1, caption1, buttons1, _
         icon1)
-        MsgBox("You can use the " & Chr(34) & " TAB " & Chr(34) & " key > Fwd + Back. (TAB or Shift + Tab).")
+        MsgBox("You can use the " & ControlChars.Quote & " TAB " & ControlChars.Quote & " key > Fwd + Back. (TAB or Shift + Tab).")
 
     End Sub
 End Class

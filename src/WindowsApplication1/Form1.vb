@@ -2,7 +2,6 @@ Imports VB = Microsoft.VisualBasic
 Imports System
 Imports System.ComponentModel
 Imports System.Drawing
-Imports System.Drawing.Color
 Imports System.Diagnostics
 Imports System.IO.Ports
 Imports System.Runtime.InteropServices

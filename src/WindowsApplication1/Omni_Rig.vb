@@ -1,5 +1,4 @@
 Imports System
-Imports System.Timers.Timer
 Imports WindowsApplication1.Module1
 Imports OmniRig
 

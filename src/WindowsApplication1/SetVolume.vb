@@ -1,6 +1,5 @@
 Imports System
 Imports System.Runtime.InteropServices
-Imports RadioFrequency
 Imports WindowsApplication1.Module1
 
 Namespace WindowsApplication1
@@ -27,9 +26,8 @@ Public Class SetVolume
 
     Private Sub SetVolume_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Location = New Point(Form1Location.X + 780, Form1Location.Y + 380)
-        ' -1 is HWND_TOPMOST and 3 is SWP_NOSIZE Or SWP_NOMOVE, so the window stays on top without
-        ' losing the size and position set above.
-        SetWindowPos(Me.Handle, -1, 0, 0, 0, 0, 3)
+        ' The window stays on top without losing the size and position set above.
+        SetWindowPos(Me.Handle, HWND_TOPMOST, 0, 0, 0, 0, SWP_NOSIZE Or SWP_NOMOVE)
     End Sub
 
 
