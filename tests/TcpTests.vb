@@ -298,6 +298,8 @@ Public Class TcpTests
                 Assert.Equal("TCP + (Icom) the COM/SerialPort (RS-232) (COM1....) must be connected.", Shown.Single())
 
                 main.Button33.PerformClick()
+                ' Polling has read the SW2's frequency before the Icom's port opens.
+                Assert.True(WaitFor(Function() main.TextBox51.Text = (10000.0).ToString("N2")))
                 main.Button13.PerformClick()
                 CType(main.Controls.Find("cboPort", True)(0), ComboBox).SelectedItem = "/dev/ttyUSB9"
                 Answer(Sub() Handle(main, "cmdOpen_Click", EventArgs.Empty))
@@ -308,6 +310,8 @@ Public Class TcpTests
                 Answer(Sub() main.Button29.PerformClick())
                 Assert.Empty(Shown)
                 Assert.True(SendSW2FreqToIcom)
+                ' Switched on, it tunes the Icom to the frequency the SW2 is already on.
+                Assert.True(WaitFor(Function() receiver.Logged("frequency 10000.00 kHz")))
                 ' Another client of the SW2 moves its frequency; the Icom follows.
                 Using other As New TcpClient("127.0.0.1", port)
                     other.GetStream().Write(System.Text.Encoding.ASCII.GetBytes("CF0100009650000;"), 0, 16)
@@ -334,7 +338,15 @@ Public Class TcpTests
             Answer(Sub() main.Button37.PerformClick())
             Assert.Equal("TCP AND OmniRig must be ON-Line / Active.", Shown.Single())
 
+            main.Button33.PerformClick()
+            Assert.True(WaitFor(Function() main.TextBox51.Text = (10000.0).ToString("N2")))
+            ' Omni-Rig opened while TCP polls tunes the rig to the frequency the SW2 is on.
             Answer(Sub() Handle(main, "Button32_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)), DialogResult.Yes)
+            Assert.True(WaitFor(Function()
+                                    F9.getrigfreq()
+                                    Return omnifreq = "10000000"
+                                End Function))
+            main.Button33.PerformClick()
             Answer(Sub() main.Button37.PerformClick())
             Assert.Empty(Shown)
             Assert.Equal(Color.Red, main.Button37.BackColor)

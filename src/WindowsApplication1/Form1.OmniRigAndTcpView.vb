@@ -421,6 +421,7 @@ Partial Public Class Form1
                         ' Compared with the exact text "On-line". Any other status takes the
                         ' conflict branch.
                         If omnirigstatus = "On-line" Then
+                            hldtcpfreq = "" ' The next SW2 frequency reply goes to the rig.
                             If omnirigstatusOK And eladsd2 = False And RadioConnected = False Then
                                 If Button7.Tag = 0 Then
                                     TextBox53.Visible = True

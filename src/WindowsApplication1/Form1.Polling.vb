@@ -301,6 +301,7 @@ Partial Public Class Form1
         Else
             If RadioConnected = True And eladsd2 = False And omnirigstatusOK = False And tcprunning = True And serialportconnected = cboPort.Text Then
                 SendSW2FreqToIcom = True 'sendfrequency
+                hldtcpfreq = "" ' The next frequency reply goes to the Icom, changed or not.
                 Button29.BackColor = Color.Red
                 Button29.Tag = 1
                 ' With the serial port open only Timer3 runs; Timer5 polls the SW2 while this is on.
@@ -479,7 +480,8 @@ Partial Public Class Form1
                     TextBox51.Text = frq.ToString("N2")
 
                     ' ******  HERE Setting Frequency Received from the ELAD SWQ/DUO RX
-                    ' The reply comes again at each poll; the radio gets a frequency that changed.
+                    ' The reply comes again at each poll; the radio gets a frequency that changed,
+                    ' or the first one after [ < Icom ] or Omni-Rig came on.
                     Dim changed As Boolean = hldtcpfreq <> freqstr
                     hldtcpfreq = freqstr
 
